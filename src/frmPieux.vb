@@ -17,7 +17,7 @@ Public Class frmPieux
             End
         Else
 
-            reponse = MsgBox("Voulez-vous quitter l'application ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, Me.Text)
+            reponse = MsgBox("Voulez-vous quitter l'application ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text)
             If reponse = vbYes Then
                 e.Cancel = False
                 End
@@ -66,7 +66,7 @@ Public Class frmPieux
         Catch ex As Exception
             Dim Erreur As String = _
             "Le fichier n'a pas pu être lu" & vbCrLf & "Merci de vérifier si le nom de fichier est correct, " & vbCrLf & vbCrLf & "Exception: " & ex.Message
-            MsgBox(Erreur, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox(Erreur, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
         End Try
     End Sub
@@ -89,7 +89,7 @@ Public Class frmPieux
             If ipp(inom) = 1 Then
                 str = Format(inom, "##")
                 ligne = "Le pieux de type n°" & str & " est hypostatique." & vbCrLf & "Modifiez sa modélisation."
-                MsgBox(ligne, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+                MsgBox(ligne, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Me.Text)
                 donnee_OK = False
                 Exit Sub
             End If
@@ -174,7 +174,7 @@ Public Class frmPieux
         'Vérification que le nom de l'affaire a été renseigné sinon pas d'enregistrement possible
         If nomAffaire = "" Then
             message = "Le nom de l'affaire n'a pas été renseigné." & vbCrLf & "Aucune sauvegarde possible."
-            MsgBox(message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox(message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
         End If
 
@@ -190,7 +190,7 @@ Public Class frmPieux
         tableau(3) = nomAffaire
         tableau(4) = ".txt"
         message = String.Concat(tableau)
-        MsgBox(message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
+        MsgBox(message, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
 
     End Sub
     Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveAsToolStripMenuItem.Click
@@ -236,7 +236,7 @@ Public Class frmPieux
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
         ' On No, reponse stays No, so closing the window will still ask.
-        reponse = MsgBox("Voulez-vous quitter l'application ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Poteau béton armé")
+        reponse = MsgBox("Voulez-vous quitter l'application ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Poteau béton armé")
         If reponse = vbYes Then End
 
 
@@ -263,7 +263,7 @@ Public Class frmPieux
         If Ty < 1 Then
             Dim titre As String
             titre = "Vous devez d'abord renseigner la géométrie de la semelle"
-            MsgBox(titre, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox(titre, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
         End If
         Dim verif As New frmVerif()
@@ -338,12 +338,12 @@ Public Class frmPieux
 
             ' Calcul_Ferraillage can clear Donnee_OK; the results menu is then left as it was.
             If Donnee_OK Then
-                MsgBox("Calcul terminée  !!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Module calcul")
+                MsgBox("Calcul terminée  !!!", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Module calcul")
                 mnuResultats.Enabled = True
             End If
         Catch ex As Exception
             ' Any exception from the calculation disables all results.
-            MsgBox("Erreur inattendue  !!!" & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Module calcul")
+            MsgBox("Erreur inattendue  !!!" & vbCrLf & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Module calcul")
             mnuResultats.Enabled = False
         End Try
     End Sub
@@ -423,7 +423,7 @@ Public Class frmPieux
             startinfo.WindowStyle = ProcessWindowStyle.Normal
         Catch ex As Exception
             message = "Problème d'accés à la calculatrice" & vbCrLf & vbCrLf & "Exception: " & ex.Message
-            MsgBox(message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pieux")
+            MsgBox(message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Pieux")
         End Try
 
     End Sub
@@ -438,7 +438,7 @@ Public Class frmPieux
             startinfo.WindowStyle = ProcessWindowStyle.Normal
         Catch ex As Exception
             message = "Problème d'accés à la calculatrice BA" & vbCrLf & vbCrLf & "Exception: " & ex.Message
-            MsgBox(message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pieux")
+            MsgBox(message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Pieux")
         End Try
 
     End Sub
@@ -457,7 +457,7 @@ Public Class frmPieux
 
         Catch ex As Exception
             message = "Problème d'accés au logiciel Excel" & vbCrLf & vbCrLf & "Exception: " & ex.Message
-            MsgBox(message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pieux")
+            MsgBox(message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Pieux")
         End Try
 
     End Sub
@@ -473,7 +473,7 @@ Public Class frmPieux
             Diagnostics.Process.Start(startinfo)
         Catch ex As Exception
             Dim message As String = "Impossible d'afficher l'Aide" & vbCrLf & "Exception: " & ex.Message
-            MsgBox(message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox(message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
         End Try
     End Sub
     Private Sub mnuApropos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuApropos.Click

@@ -1,0 +1,60 @@
+Imports System.IO
+
+Public Class FichierTests
+
+    Public Sub New()
+        Preparer()
+    End Sub
+
+    <Fact>
+    Public Sub Nouveau_remet_tout_a_zero()
+        Assert.True(OuvrirExemple())
+        Dim fenetre As New frmPieux()
+        Dim boites = AvecBoites(Sub() fenetre.NewToolStripMenuItem.PerformClick())
+        Assert.Equal(2, boites.Count)
+        Assert.Equal("Exemple 1", nomAffaire)
+        Assert.Equal(0, Ty)
+        Assert.Equal(0, nf(1))
+        Assert.Equal(0.0, n0(1))
+        Assert.Equal(25, fc)
+    End Sub
+
+    <Fact>
+    Public Sub Ouvrir_lit_l_exemple()
+        Assert.True(OuvrirExemple())
+        Assert.Equal("Exemple", nomAffaire)
+        Assert.Equal(1, Ty)
+        Assert.Equal(2, nf(1))
+        Assert.Equal(0.8, dp(1))
+        Assert.Equal(-1.5, y(1, 1))
+        Assert.Equal(3, nCouche(1))
+        Assert.Equal(40000.0, k(1, 3, 2))
+        Assert.Equal(1500.0, n0(1))
+        Assert.Equal(12, nbarLproj(1, 2))
+    End Sub
+
+    <Fact>
+    Public Sub Ouvrir_refuse_une_section_inconnue()
+        Dim fichier As String = Path.GetTempFileName()
+        File.WriteAllLines(fichier, {"Pieux beton arme", "Fondations", "1 2 3"})
+        Assert.False(Ouvrir(fichier))
+        File.Delete(fichier)
+    End Sub
+
+    <Fact>
+    Public Sub Enregistrer_puis_relire_donne_le_meme_projet()
+        Assert.True(OuvrirExemple())
+        Dim fichier As String = Path.GetTempFileName()
+        l_strFileName = fichier
+        Ecriture_Fichier()
+        Dim ecrit As String() = File.ReadAllLines(fichier)
+        Preparer()
+        Assert.True(Ouvrir(fichier))
+        Ecriture_Fichier()
+        Assert.Equal(ecrit, File.ReadAllLines(fichier))
+        Assert.Equal(1.5, y(1, 2))
+        Assert.Equal(20000.0, k(1, 2, 2))
+        File.Delete(fichier)
+    End Sub
+
+End Class

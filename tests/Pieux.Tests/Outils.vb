@@ -1,0 +1,80 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What every test shares: the French culture the program expects, a fresh project, the example
+''' file, and the closing of the modal boxes (MsgBox, InputBox) that the program opens.
+''' </summary>
+Module Outils
+
+    Public ReadOnly Racine As String = TrouverRacine()
+
+    Private Function TrouverRacine() As String
+        Dim dossier As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(dossier, "data", "Exemple.txt"))
+            dossier = Path.GetDirectoryName(dossier.TrimEnd(Path.DirectorySeparatorChar))
+        End While
+        Return dossier
+    End Function
+
+    Public Sub Preparer()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
+        Mise_a_zero_generale()
+    End Sub
+
+    ''' <summary>
+    ''' Reads a project file as Fichier > Ouvrir does, and gives back Donnee_OK.
+    ''' </summary>
+    Public Function Ouvrir(ByVal fichier As String) As Boolean
+        Dim lecture_normale As Boolean
+        l_strFileName = fichier
+        Lecture_fichier(lecture_normale)
+        Return lecture_normale
+    End Function
+
+    Public Function OuvrirExemple() As Boolean
+        Return Ouvrir(Path.Combine(Racine, "data", "Exemple.txt"))
+    End Function
+
+    ''' <summary>
+    ''' Runs the action; each modal box it opens is answered with its accept button (OK, Yes) or
+    ''' closed, and the texts it showed are given back.
+    ''' </summary>
+    Public Function AvecBoites(ByVal action As Action) As List(Of String)
+        Dim textes As New List(Of String)
+        Dim minuterie As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler minuterie.Tick,
+            Sub()
+                For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+                    If f.Modal AndAlso f.Visible Then
+                        textes.Add(TexteDe(f))
+                        If f.AcceptButton IsNot Nothing Then
+                            f.AcceptButton.PerformClick()
+                        Else
+                            f.Close()
+                        End If
+                    End If
+                Next
+            End Sub
+        minuterie.Start()
+        Try
+            action()
+        Finally
+            minuterie.Stop()
+            minuterie.Dispose()
+        End Try
+        Return textes
+    End Function
+
+    Private Function TexteDe(ByVal c As Control) As String
+        Dim texte As String = c.Text
+        For Each enfant As Control In c.Controls
+            texte &= vbLf & TexteDe(enfant)
+        Next
+        Return texte
+    End Function
+
+End Module
