@@ -530,7 +530,6 @@ Module Lecture
     ''' </summary>
     Private Sub Aciers(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer, ByRef k1 As Integer)
         Dim dd, ss, lg As Integer 'counting words and index of a (new) word
-        Dim i As Integer
         Dim ctw(15) As Integer
         Dim jj As Integer
         Dim motcle As String
@@ -554,15 +553,10 @@ Module Lecture
                 lg = Len(mot(ss + 1))
             End If
         Loop Until ctw(ss) = 0
-        jj = 0
-        For i = 1 To k1
-            jj = jj + nf(k1)
-        Next i
-        If k > jj Then k1 = k1 + 1
-        jj = k - jj
-        If jj <= 0 Then
-            jj = k
-        End If
+        ' Each type takes maxx(nf, Ty) lines, so line k past type k1's block starts the next type,
+        ' and jj is the row within the type's block.
+        If k > k1 * maxx(nf, Ty) Then k1 = k1 + 1
+        jj = k - (k1 - 1) * maxx(nf, Ty)
         ' Arrays from an earlier read are reused unless they are missing or their first dimension
         ' is smaller than Ty + 1. The second dimension is not compared.
         If phiALproj Is Nothing Then

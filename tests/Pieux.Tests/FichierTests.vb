@@ -45,15 +45,29 @@ Public Class FichierTests
     Public Sub Enregistrer_puis_relire_donne_le_meme_projet()
         Assert.True(OuvrirExemple())
         Dim fichier As String = Path.GetTempFileName()
-        l_strFileName = fichier
-        Ecriture_Fichier()
-        Dim ecrit As String() = File.ReadAllLines(fichier)
+        Dim ecrit As String() = Enregistrer(fichier)
         Preparer()
         Assert.True(Ouvrir(fichier))
-        Ecriture_Fichier()
-        Assert.Equal(ecrit, File.ReadAllLines(fichier))
+        Assert.Equal(ecrit, Enregistrer(fichier))
         Assert.Equal(1.5, y(1, 2))
         Assert.Equal(20000.0, k(1, 2, 2))
+        File.Delete(fichier)
+    End Sub
+
+    <Fact>
+    Public Sub Deux_types_se_relisent_a_l_identique()
+        Assert.True(OuvrirDeuxTypes())
+        Assert.Equal({2, 1}, {nf(1), nf(2)})
+        Assert.Equal({3, 2}, {nCouche(1), nCouche(2)})
+        Assert.Equal(40000.0, k(2, 2, 2))
+        Assert.Equal(3, nbTirant)
+        Assert.Equal({0.02, 0.02, 0.016, 0}, {phiALproj(1, 1), phiALproj(1, 2), phiALproj(2, 1), phiALproj(2, 2)})
+        Assert.Equal(10, nbarLproj(2, 1))
+        Dim fichier As String = Path.GetTempFileName()
+        Dim ecrit As String() = Enregistrer(fichier)
+        Preparer()
+        Assert.True(Ouvrir(fichier))
+        Assert.Equal(ecrit, Enregistrer(fichier))
         File.Delete(fichier)
     End Sub
 

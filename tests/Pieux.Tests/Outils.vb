@@ -31,12 +31,29 @@ Module Outils
     Public Function Ouvrir(ByVal fichier As String) As Boolean
         Dim lecture_normale As Boolean
         l_strFileName = fichier
-        Lecture_fichier(lecture_normale)
+        AvecBoites(Sub() Lecture_fichier(lecture_normale))
         Return lecture_normale
+    End Function
+
+    ''' <summary>
+    ''' Writes the project as Fichier > Enregistrer sous does, and gives back its lines.
+    ''' </summary>
+    Public Function Enregistrer(ByVal fichier As String) As String()
+        l_strFileName = fichier
+        Assert.Empty(AvecBoites(Sub() Ecriture_Fichier()))
+        Return IO.File.ReadAllLines(fichier)
     End Function
 
     Public Function OuvrirExemple() As Boolean
         Return Ouvrir(Path.Combine(Racine, "data", "Exemple.txt"))
+    End Function
+
+    ''' <summary>
+    ''' Two pile types (2 rows of 1 pile, 3 layers; 1 row of 2 raked piles, 2 layers), 3 ties and
+    ''' imposed bars.
+    ''' </summary>
+    Public Function OuvrirDeuxTypes() As Boolean
+        Return Ouvrir(Path.Combine(Racine, "tests", "Pieux.Tests", "DeuxTypes.txt"))
     End Function
 
     ''' <summary>
