@@ -229,8 +229,8 @@ Module Affichage_Note_de_Calcul
                 Affichage(texte)
                 texte = "sous efforts soutenus :"
                 Affichage1(texte)
-                ' n has a combined entry at index 3, read as stored rather than summed like the
-                ' displacements above.
+                ' n has a combined entry at index 3, the sum of the two cases stored by
+                ' Calcul_Pieux.
                 a = Format(n(1, i, fine), "#0.0000")
                 texte = "N (KN) = " & a
                 Affichage(texte)

@@ -12,13 +12,13 @@ Module Calcul
         '   Calcul des efforts, moments, rotations et déplacements le long des pieux
         '--------------------------------------------------------------------
         Dim iPt As Integer
-        Dim MM(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
-        Dim MK(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
-        Dim MT(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
-        Dim MN(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
-        Dim Mo(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
+        Dim MM(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
+        Dim MK(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
+        Dim MT(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
+        Dim MN(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
+        Dim Mo(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
         Dim EI(2, Ty) As Double                                     ' Rigidité en flexion des pieux
-        Dim MAMB(Maxxx(np, Ty, Maxx(nf, Ty))) As Double
+        Dim MAMB(Max(Maxxx(np, Ty, Maxx(nf, Ty)), nbTirant)) As Double
         Dim hc(Maxx(nCouche, Ty)) As Double
         Dim kc(Maxx(nCouche, Ty)) As Double
         Dim kp(Maxx(nCouche, Ty)) As Double
@@ -470,7 +470,8 @@ Module Calcul
         ' Cumul des deux cas de charge
         For i = 1 To Ty
             For jf = 1 To nf(i)
-                For ip = 0 To iPt
+                n(3, i, jf) = n(1, i, jf) + n(2, i, jf)
+                For ip = 0 To nCouche(i) * Precision
                     ' Case 3 is the point-by-point sum of the two load cases, so its maxima
                     ' belong to the summed profile, not to a sum of maxima.
                     dyp(3, i, jf, ip) = dyp(1, i, jf, ip) + dyp(2, i, jf, ip)

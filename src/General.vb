@@ -157,10 +157,10 @@ Module General
         fc = 25
         Vgb = 1.5
         Choix_Eyb = 1
-        ' Must follow the fc assignment. With fc = 25, 25^(1/3) ≈ 2.924, so Eyb(1) ≈ 32164 and
-        ' Eyb(2) ≈ 10819.
-        Eyb(1) = 11000 * (fc) ^ (1 / 3)
-        Eyb(2) = 3700 * (fc) ^ (1 / 3)
+        ' Must follow the fc assignment. With fc = 25, 25^(1/3) ≈ 2.924, so the deferred modulus
+        ' Eyb(1) ≈ 10819 and the instantaneous Eyb(2) ≈ 32164.
+        Eyb(1) = 3700 * (fc) ^ (1 / 3)
+        Eyb(2) = 11000 * (fc) ^ (1 / 3)
 
         fe = 500
         Eys = 200000

@@ -37,9 +37,9 @@ Public Class frmCourbe
             CBoxType.Items.Add("Pieux de type n° : " & CStr(i))
         Next
 
-        ' The row list is built once from nf(Ty), the count for type number Ty, and is not rebuilt
+        ' The row list is built once from the largest row count of all types, and is not rebuilt
         ' when CBoxType changes.
-        For i = 1 To nf(Ty)
+        For i = 1 To Maxx(nf, Ty)
             CBoxFile.Items.Add("File n° : " & CStr(i))
         Next
 
@@ -312,7 +312,7 @@ Public Class frmCourbe
                 If CBoxTotal.Checked = True Then
                     If maxi_Rot < max_Rot(3, f, e) Then maxi_Rot = max_Rot(3, f, e)
                 End If
-                If maxi_Rot < 0.001 Then
+                If maxi_Rot = 0 Then
                     rapport = 1
                 Else
                     rapport = (Image.Width * 0.45) / (maxi_Rot)
@@ -357,7 +357,7 @@ Public Class frmCourbe
                 If CBoxTotal.Checked = True Then
                     If maxi_Depl < max_Depl(3, f, e) Then maxi_Depl = max_Depl(3, f, e)
                 End If
-                If maxi_Depl < 0.001 Then
+                If maxi_Depl = 0 Then
                     rapport = 1
                 Else
                     rapport = (Image.Width * 0.45) / (maxi_Depl)

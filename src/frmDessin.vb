@@ -305,9 +305,9 @@ Public Class frmDessin
         For i = 1 To Ty
             CBoxPieu.Items.Add("Pieux de type n° : " & i)
         Next
-        ' The row list is built from nf(Ty), the row count of the last type, and is used for every
+        ' The row list is built from the largest row count of all types, and is used for every
         ' type.
-        For i = 1 To nf(Ty)
+        For i = 1 To Maxx(nf, Ty)
             CBoxFile.Items.Add("File n° : " & i)
         Next
 

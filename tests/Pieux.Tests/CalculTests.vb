@@ -37,6 +37,7 @@ Public Class CalculTests
         Executer()
         VerifierEquilibre(1, n0(1), t0(1))
         VerifierEquilibre(2, n0(2), t0(2))
+        VerifierEquilibre(3, n0(1) + n0(2), t0(1) + t0(2))
         For Each valeur As Double In m
             Assert.False(Double.IsNaN(valeur))
         Next
@@ -44,6 +45,18 @@ Public Class CalculTests
         Assert.Equal(0.02, phiAL(1, 1))
         Assert.True(nbarT(1, 1) > 0)
         Assert.True(Nrb(1, 1) <> 0)
+    End Sub
+
+    <Fact>
+    Public Sub Deux_types_avec_plus_de_tirants_que_de_pieux_par_file()
+        Assert.True(OuvrirDeuxTypes())
+        Executer()
+        ' Type 1 has 3 layers (30 points), type 2 only 2: the cumulated profile of type 1 runs
+        ' to its toe.
+        Dim pointe As Integer = nCouche(1) * Precision
+        Assert.Equal(m(1, 1, 1, pointe) + m(2, 1, 1, pointe), m(3, 1, 1, pointe))
+        Assert.Equal(dyp(1, 1, 1, pointe) + dyp(2, 1, 1, pointe), dyp(3, 1, 1, pointe))
+        Assert.NotEqual(0.0, dyp(3, 1, 1, pointe))
     End Sub
 
 End Class
