@@ -4,14 +4,14 @@ Public Class frmSemelle
     Private i_pieu As Integer = 1
     Private i_file As Integer = 1
     ''' <summary>
-    ''' Backups are sized from Ty and nf when the form is built, so both must be set before the
-    ''' dialog is created. Index 0 is never used; types and rows run from 1.
+    ''' Backups are sized from Ty and the largest row count when the form is built, so both must be
+    ''' set before the dialog is created. Index 0 is never used; types and rows run from 1.
     ''' </summary>
     Private dp1(Ty) As Double   ' sauvegarde
     Private l1(Ty) As Double    ' sauvegarde
     Private alpha1(Ty) As Double    ' sauvegarde
-    Private y1(Ty, nf(Ty)) As Double    ' sauvegarde
-    Private np1(Ty, nf(Ty)) As Integer    ' sauvegarde
+    Private y1(Ty, Maxx(nf, Ty)) As Double    ' sauvegarde
+    Private np1(Ty, Maxx(nf, Ty)) As Integer    ' sauvegarde
     Private ipp1(Ty) As Integer ' sauvegarde
     Private nf1(Ty) As Integer ' sauvegarde
     Private TY1 As Integer  ' sauvegarde
@@ -35,7 +35,7 @@ Public Class frmSemelle
             ReDim phiALproj(Ty, Maxx(nf, Ty))
             ReDim nbarLproj(Ty, Maxx(nf, Ty))
         Else
-            If (Ty + 1) > phiALproj.GetLength(0) Then
+            If (Ty + 1) > phiALproj.GetLength(0) Or (Maxx(nf, Ty) + 1) > phiALproj.GetLength(1) Then
                 ReDim phiAtproj(Ty, Maxx(nf, Ty))
                 ReDim phiALproj(Ty, Maxx(nf, Ty))
                 ReDim nbarLproj(Ty, Maxx(nf, Ty))
@@ -157,14 +157,15 @@ Public Class frmSemelle
     Private Sub Lecture_initialisation()
         Dim i, j As Integer
         ' ReDim discards whatever was entered in the dialog; the arrays are then refilled from the
-        ' backups taken at load.
-        ReDim nf(TY1)    ' nombre de files de pieux
-        ReDim np(TY1, Maxx(nf1, TY1))   ' nombre de pieux par file
-        ReDim ipp(TY1)  '  condition en pied de pieu = 1 (libre), 2 (articule), 3 (encastre)
-        ReDim dp(TY1)               ' diamètre des pieux
-        ReDim alpha(TY1)             '  inclinaison des pieux
-        ReDim l(TY1)                 ' longueur des pieux
-        ReDim y(TY1, Maxx(nf1, TY1)) ' position de chaque file suivant l'axe de la semelle
+        ' backups taken at load. Upper bound 1 at least, as Mise_a_zero_generale leaves a new
+        ' project, so that index 1 stays usable.
+        ReDim nf(Max(TY1, 1))    ' nombre de files de pieux
+        ReDim np(Max(TY1, 1), Max(Maxx(nf1, TY1), 1))   ' nombre de pieux par file
+        ReDim ipp(Max(TY1, 1))  '  condition en pied de pieu = 1 (libre), 2 (articule), 3 (encastre)
+        ReDim dp(Max(TY1, 1))               ' diamètre des pieux
+        ReDim alpha(Max(TY1, 1))             '  inclinaison des pieux
+        ReDim l(Max(TY1, 1))                 ' longueur des pieux
+        ReDim y(Max(TY1, 1), Max(Maxx(nf1, TY1), 1)) ' position de chaque file suivant l'axe de la semelle
         For i = 1 To TY1
             dp(i) = dp1(i)
             ipp(i) = ipp1(i)
@@ -331,14 +332,16 @@ Public Class frmSemelle
         Call Lecture()
 
         i_pieu = i_pieu + 1
+        i_file = 1
 
         'Redimensionnement des tables si nécessaire
         If (i_pieu + 1) > dp.GetLength(0) Then
-            ' One-dimensional arrays can keep their contents through ReDim Preserve.
-            ReDim Preserve nf(i_pieu), ipp(i_pieu), dp(i_pieu), alpha(i_pieu), l(i_pieu)
+            ' One-dimensional arrays can keep their contents through ReDim Preserve. They grow to
+            ' Ty types at once, since Maxx below reads up to Ty.
+            ReDim Preserve nf(Ty), ipp(Ty), dp(Ty), alpha(Ty), l(Ty)
             'On en profite pour agrandir le tableau yp
-            ReDim yp(i_pieu, Maxx(nf, Ty))
-            ReDim npp(i_pieu, Maxx(nf, Ty))
+            ReDim yp(Ty, Maxx(nf, Ty))
+            ReDim npp(Ty, Maxx(nf, Ty))
 
             For i = 1 To Ty
                 For j = 1 To nf(i)
@@ -348,8 +351,8 @@ Public Class frmSemelle
             Next i
             ' Preserve can only grow the last dimension, so y and np are copied out to yp and npp,
             ' reallocated with more types, and copied back.
-            ReDim y(i_pieu, Maxx(nf, Ty))
-            ReDim np(i_pieu, Maxx(nf, Ty))
+            ReDim y(Ty, Maxx(nf, Ty))
+            ReDim np(Ty, Maxx(nf, Ty))
             For i = 1 To Ty
                 For j = 1 To nf(i)
                     y(i, j) = yp(i, j)
@@ -365,9 +368,8 @@ Public Class frmSemelle
         lblNbFiles.Text = "Nombre de files de pieux de type n°" & str & " :"
         lblFiles.Text = "File n°" & str1
         ' A diameter above 0.1 m (10 cm) marks a type already entered; otherwise the fields are
-        ' cleared for a new entry, and i_file is not reset in that case.
+        ' cleared for a new entry.
         If dp(i_pieu) > 0.1 Then
-            i_file = 1
             Affichage()
         Else
             Efface_Affichage()
@@ -422,17 +424,18 @@ Public Class frmSemelle
         'Redimensionnement des tables si nécessaire
         If (i_file + 1) > y.GetLength(1) Then
             'On agrandi le tableau yp
-            ReDim yp(i_pieu, Maxx(nf, Ty))
-            ReDim npp(i_pieu, Maxx(nf, Ty))
-            For i = 1 To Ty
+            ' Ty may not be read yet, so every type the arrays hold is kept (UBound(nf)).
+            ReDim yp(UBound(nf), Maxx(nf, UBound(nf)))
+            ReDim npp(UBound(nf), Maxx(nf, UBound(nf)))
+            For i = 1 To UBound(nf)
                 For j = 1 To y.GetLength(1) - 1
                     yp(i, j) = y(i, j)
                     npp(i, j) = np(i, j)
                 Next
             Next
-            ReDim y(i_pieu, Maxx(nf, Ty))
-            ReDim np(i_pieu, Maxx(nf, Ty))
-            For i = 1 To Ty
+            ReDim y(UBound(nf), Maxx(nf, UBound(nf)))
+            ReDim np(UBound(nf), Maxx(nf, UBound(nf)))
+            For i = 1 To UBound(nf)
                 For j = 1 To nf(i)
                     y(i, j) = yp(i, j)
                     np(i, j) = npp(i, j)
