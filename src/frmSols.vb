@@ -17,8 +17,8 @@ Public Class frmSols
         ' The arrays are restored from the load-time copy only when ncouche1(1) is above zero.
         If ncouche1(1) > 0.1 Then
             For i As Integer = 1 To Ty
-                nCouche(Ty) = ncouche1(Ty)
-                For j As Integer = 1 To nCouche(Ty)
+                nCouche(i) = ncouche1(i)
+                For j As Integer = 1 To nCouche(i)
                     k(i, j, 1) = k1(i, j, 1)
                     k(i, j, 2) = k1(i, j, 2)
                 Next
@@ -87,13 +87,15 @@ Public Class frmSols
     End Sub
 
     Private Sub Stockage_provisoire()
+        ' A type added in Pieux since the soils were entered is not in nCouche yet.
+        Dim nb_type As Integer = Math.Min(Ty, UBound(nCouche))
         If nCouche(1) <> 0 Then
             
-            ReDim k1(Ty, Maxx(nCouche, Ty), 2)
+            ReDim k1(Ty, Maxx(nCouche, nb_type), 2)
 
-            For i As Integer = 1 To Ty
-                ncouche1(Ty) = nCouche(Ty)
-                For j As Integer = 1 To ncouche1(Ty)
+            For i As Integer = 1 To nb_type
+                ncouche1(i) = nCouche(i)
+                For j As Integer = 1 To ncouche1(i)
                     k1(i, j, 1) = k(i, j, 1)
                     k1(i, j, 2) = k(i, j, 2)
                 Next
@@ -187,8 +189,8 @@ Public Class frmSols
         'traitement pour ajouter une couche de sol '
         'redim preserve ne marche pas pour plus d'une '
         If nCouche(i_type) + 1 > h.GetLength(1) Then
-            Dim k_temp(Ty, nCouche(i_type), 2) As Double
-            Dim h_temp(Ty, nCouche(i_type)) As Double
+            Dim k_temp(Ty, Maxx(nCouche, Ty), 2) As Double
+            Dim h_temp(Ty, Maxx(nCouche, Ty)) As Double
 
             For i As Integer = 1 To Ty
                 For j As Integer = 1 To h.GetLength(1) - 1
