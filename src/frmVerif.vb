@@ -11,9 +11,9 @@ Public Class frmVerif
             ReDim phiALproj(Ty, Maxx(nf, Ty))
             ReDim nbarLproj(Ty, Maxx(nf, Ty))
         Else
-            ' ReDim without Preserve clears all three arrays. Only phiALproj is tested, so the
-            ' other two are taken to have the same shape.
-            If (Ty + 1) > phiALproj.GetLength(0) Then
+            ' ReDim without Preserve clears all three arrays, when a type or a row was added. Only
+            ' phiALproj is tested, so the other two are taken to have the same shape.
+            If (Ty + 1) > phiALproj.GetLength(0) Or (Maxx(nf, Ty) + 1) > phiALproj.GetLength(1) Then
                 ReDim phiAtproj(Ty, Maxx(nf, Ty))
                 ReDim phiALproj(Ty, Maxx(nf, Ty))
                 ReDim nbarLproj(Ty, Maxx(nf, Ty))
@@ -217,6 +217,7 @@ Public Class frmVerif
         Call Lecture()
         i_typ = i_typ - 1
         If i_typ = 0 Then i_typ = 1
+        i_file = 1
         ' The minimum section depends only on dp(i_typ), so it is refreshed on type changes only.
         Call Acier_min()
         Call affichage()
@@ -226,6 +227,7 @@ Public Class frmVerif
         Call Lecture()
         i_typ = i_typ + 1
         If i_typ > Ty Then i_typ = Ty
+        i_file = 1
         Call Acier_min()
         Call affichage()
 

@@ -1,0 +1,55 @@
+''' <summary>
+''' Hypothèses > Vérification avec aciers imposés (frmVerif).
+''' </summary>
+Public Class VerifTests
+
+    Public Sub New()
+        Preparer()
+    End Sub
+
+    Private Sub SaisirAciers(ByVal f As frmVerif, ByVal transversal As String, ByVal longitudinal As String, ByVal nombre As String)
+        f.ChkBxTransversal.Checked = True
+        f.CBoxTransversal.Text = transversal
+        f.ChkBxCentral.Checked = True
+        f.CBoxLitCentral1.Text = longitudinal
+        f.Textna.Text = nombre
+    End Sub
+
+    <Fact>
+    Public Sub Aciers_de_deux_types_vont_a_leur_file()
+        Assert.True(OuvrirDeuxTypes())
+        ReDim phiAtproj(2, 2), phiALproj(2, 2), nbarLproj(2, 2)
+        Dim f As New frmVerif()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                SaisirAciers(f, "8", "20", "10")
+                f.BtnFilePlus.PerformClick()
+                SaisirAciers(f, "10", "25", "8")
+                f.BtnPieuPlus.PerformClick()
+                Assert.Equal("File n°1", f.lblFiles.Text)
+                SaisirAciers(f, "12", "16", "16")
+                f.BtnOK.PerformClick()
+            End Sub)
+        Assert.Empty(boites)
+        Assert.Equal({0.02, 0.025, 0.016, 0}, {phiALproj(1, 1), phiALproj(1, 2), phiALproj(2, 1), phiALproj(2, 2)})
+        Assert.Equal({10, 8, 16}, {nbarLproj(1, 1), nbarLproj(1, 2), nbarLproj(2, 1)})
+        Assert.Equal(0.012, phiAtproj(2, 1))
+    End Sub
+
+    <Fact>
+    Public Sub Section_insuffisante_refusee()
+        Assert.True(OuvrirExemple())
+        Dim f As New frmVerif()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                SaisirAciers(f, "8", "12", "4")
+                f.BtnOK.PerformClick()
+                f.BtnAnnuler.PerformClick()
+            End Sub)
+        Assert.Single(boites)
+        Assert.Equal(4, nbarLproj(1, 1))
+    End Sub
+
+End Class
