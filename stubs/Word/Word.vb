@@ -156,15 +156,22 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Footers As New HeadersFooters()
     End Class
 
-    Public Class HeadersFooters
-        Private ReadOnly m_items As New Dictionary(Of WdHeaderFooterIndex, HeaderFooter)
+    ''' <summary>
+    ''' A collection whose items are made on first use, one per key (headers, footers, borders).
+    ''' </summary>
+    Public Class KeyedItems(Of TKey, TItem As New)
+        Private ReadOnly m_items As New Dictionary(Of TKey, TItem)
 
-        Default Public ReadOnly Property Item(ByVal Index As WdHeaderFooterIndex) As HeaderFooter
+        Default Public ReadOnly Property Item(ByVal Index As TKey) As TItem
             Get
-                If Not m_items.ContainsKey(Index) Then m_items(Index) = New HeaderFooter()
+                If Not m_items.ContainsKey(Index) Then m_items(Index) = New TItem()
                 Return m_items(Index)
             End Get
         End Property
+    End Class
+
+    Public Class HeadersFooters
+        Inherits KeyedItems(Of WdHeaderFooterIndex, HeaderFooter)
     End Class
 
     Public Class HeaderFooter
@@ -216,14 +223,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Borders
-        Private ReadOnly m_items As New Dictionary(Of WdBorderType, Border)
-
-        Default Public ReadOnly Property Item(ByVal Index As WdBorderType) As Border
-            Get
-                If Not m_items.ContainsKey(Index) Then m_items(Index) = New Border()
-                Return m_items(Index)
-            End Get
-        End Property
+        Inherits KeyedItems(Of WdBorderType, Border)
     End Class
 
     Public Class Border
