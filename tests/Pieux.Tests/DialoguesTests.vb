@@ -73,7 +73,7 @@ Public Class DialoguesTests
                 f.BtnOK.PerformClick()
                 f.BtnAnnuler.PerformClick()
             End Sub)
-        Assert.Single(boites)
+        Assert.Contains("Erreur de lecture", Assert.Single(boites))
         Assert.Equal(0, nbTirant)
     End Sub
 
@@ -122,7 +122,7 @@ Public Class DialoguesTests
             Assert.Empty(AvecBoites(Sub() fenetre.mnuCalculatriceWindows.PerformClick()))
             Assert.Empty(AvecBoites(Sub() fenetre.mnuCalculetteBA.PerformClick()))
             Assert.Empty(AvecBoites(Sub() fenetre.mnuCombinaisonAciersHA.PerformClick()))
-            Assert.Single(AvecBoites(Sub() fenetre.mnuAide.PerformClick()))
+            Assert.Contains("Impossible d'afficher l'Aide", Assert.Single(AvecBoites(Sub() fenetre.mnuAide.PerformClick())))
         Finally
             Environment.SetEnvironmentVariable("PATH", chemin)
         End Try

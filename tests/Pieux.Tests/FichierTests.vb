@@ -55,6 +55,20 @@ Public Class FichierTests
     End Sub
 
     <Fact>
+    Public Sub Enregistrer_refuse_sans_nom_ou_avec_un_pied_libre_sous_tete_articulee()
+        Assert.True(OuvrirExemple())
+        Dim fenetre As New frmPieux()
+        nomAffaire = ""
+        Dim boites = AvecBoites(Sub() fenetre.SaveToolStripMenuItem.PerformClick())
+        Assert.Contains("Le nom de l'affaire n'a pas été renseigné.", Assert.Single(boites))
+        nomAffaire = "Exemple"
+        Encastre = False
+        ipp(1) = 1
+        boites = AvecBoites(Sub() fenetre.SaveToolStripMenuItem.PerformClick())
+        Assert.Contains("est hypostatique", Assert.Single(boites))
+    End Sub
+
+    <Fact>
     Public Sub Deux_types_se_relisent_a_l_identique()
         Assert.True(OuvrirDeuxTypes())
         Assert.Equal({2, 1}, {nf(1), nf(2)})

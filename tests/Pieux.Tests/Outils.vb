@@ -67,7 +67,9 @@ Module Outils
             Sub()
                 For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
                     If f.Modal AndAlso f.Visible Then
-                        textes.Add(TexteDe(f))
+                        ' Mono's message box draws its text itself and keeps it in this field.
+                        Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        textes.Add(TexteDe(f) & If(message Is Nothing, "", vbLf & CStr(message.GetValue(f))))
                         If f.AcceptButton IsNot Nothing Then
                             f.AcceptButton.PerformClick()
                         Else

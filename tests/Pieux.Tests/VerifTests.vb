@@ -48,7 +48,7 @@ Public Class VerifTests
                 f.BtnOK.PerformClick()
                 f.BtnAnnuler.PerformClick()
             End Sub)
-        Assert.Single(boites)
+        Assert.Contains("Section d'acier insuffisante: 4,52 cm² prévu pour25,13 cm² requis.", Assert.Single(boites))
         Assert.Equal(4, nbarLproj(1, 1))
     End Sub
 
