@@ -5,18 +5,6 @@ Public Class CalculTests
     End Sub
 
     ''' <summary>
-    ''' Exécution from the menu, as the program runs it; the "Calcul terminée" box is answered.
-    ''' </summary>
-    Private Function Executer() As List(Of String)
-        Dim fenetre As New frmPieux()
-        ' As frmPieux_Load leaves it, results stay disabled until a calculation succeeds.
-        fenetre.mnuResultats.Enabled = False
-        Dim boites = AvecBoites(Sub() fenetre.mnuExecution.PerformClick())
-        Assert.True(fenetre.mnuResultats.Enabled, String.Join(vbLf, boites))
-        Return boites
-    End Function
-
-    ''' <summary>
     ''' The head forces of every pile, row by row, add up to the applied N and T.
     ''' </summary>
     Private Sub VerifierEquilibre(ByVal iut As Integer, ByVal n_applique As Double, ByVal t_applique As Double)

@@ -31,8 +31,7 @@ Public Class DialoguesTests
     <Fact>
     Public Sub Tirants_saisis_vont_au_calcul_et_au_fichier()
         Assert.True(OuvrirExemple())
-        Dim fenetre As New frmPieux()
-        AvecBoites(Sub() fenetre.mnuExecution.PerformClick())
+        Executer()
         Dim sans_tirant As Double = m(1, 1, 1, 0)
 
         Dim f As New frmTirant()
@@ -50,7 +49,7 @@ Public Class DialoguesTests
         Assert.Equal(1, nbTirant)
         Assert.Equal(-2.5, Ytirant)
         Assert.Equal(Math.PI / 6, alphaTirant, 12)
-        AvecBoites(Sub() fenetre.mnuExecution.PerformClick())
+        Executer()
         Assert.NotEqual(sans_tirant, m(1, 1, 1, 0))
 
         Dim fichier As String = Path.GetTempFileName()
@@ -94,8 +93,7 @@ Public Class DialoguesTests
     <Fact>
     Public Sub Note_de_calcul_reprend_les_resultats()
         Assert.True(OuvrirExemple())
-        Dim fenetre As New frmPieux()
-        AvecBoites(Sub() fenetre.mnuExecution.PerformClick())
+        Dim fenetre As frmPieux = Executer()
         Dim sortie As New StringWriter()
         Dim console_avant As TextWriter = Console.Out
         Console.SetOut(sortie)

@@ -57,6 +57,19 @@ Module Outils
     End Function
 
     ''' <summary>
+    ''' Exécution from the menu of a new main window, as the program runs it; the "Calcul terminée"
+    ''' box is answered, and the results must come out enabled.
+    ''' </summary>
+    Public Function Executer() As frmPieux
+        Dim fenetre As New frmPieux()
+        ' As frmPieux_Load leaves it, results stay disabled until a calculation succeeds.
+        fenetre.mnuResultats.Enabled = False
+        Dim boites = AvecBoites(Sub() fenetre.mnuExecution.PerformClick())
+        Assert.True(fenetre.mnuResultats.Enabled, String.Join(vbLf, boites))
+        Return fenetre
+    End Function
+
+    ''' <summary>
     ''' Runs the action; each modal box it opens is answered with its accept button (OK, Yes) or
     ''' closed, and the texts it showed are given back.
     ''' </summary>
