@@ -68,8 +68,8 @@ Public Class frmSols
     ' fin du traitement textbox Pf
 
     Private Sub frmSols_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The snapshot must be taken before the ReDim below, which clears k, h and nCouche for
-        ' every pile type, not only the added one.
+        ' The snapshot is taken before the resize below, which adds room for the types added in
+        ' Pieux.
         Stockage_provisoire()
         CBoxPression.Items.Add("Les unités de pression sont en MPa")
         CBoxPression.Items.Add("Les unités de pression sont en KPa")
@@ -77,11 +77,20 @@ Public Class frmSols
         Call affichage()
 
         'si on a ajouter au moins un pieu on doit augmenter les tableaux de valeur k et h '
+        'redim preserve ne marche pas pour la premiere dimension : les couches saisies sont recopiees '
         If Ty + 1 > h.GetLength(0) Then
-
-            ReDim k(Ty, 1, 2)
-            ReDim h(Ty, 1)
-            ReDim nCouche(Ty)
+            Dim k_temp(,,) As Double = k
+            Dim h_temp(,) As Double = h
+            ReDim k(Ty, k_temp.GetUpperBound(1), 2)
+            ReDim h(Ty, h_temp.GetUpperBound(1))
+            ReDim Preserve nCouche(Ty)
+            For i As Integer = 1 To h_temp.GetUpperBound(0)
+                For j As Integer = 1 To h_temp.GetUpperBound(1)
+                    k(i, j, 1) = k_temp(i, j, 1)
+                    k(i, j, 2) = k_temp(i, j, 2)
+                    h(i, j) = h_temp(i, j)
+                Next
+            Next
         End If
         TextNsol.Focus()
     End Sub

@@ -75,8 +75,23 @@ Public Class SolsTests
                 f.OK_Button.PerformClick()
             End Sub)
         Assert.Empty(boites)
-        Assert.Equal(1, nCouche(2))
-        Assert.Equal(30000.0, k(2, 1, 2))
+        Assert.Equal({3, 1}, {nCouche(1), nCouche(2)})
+        Assert.Equal({5000.0, 10000, 20000, 40000, 30000}, {k(1, 1, 1), k(1, 1, 2), k(1, 2, 2), k(1, 3, 2), k(2, 1, 2)})
+        Assert.Equal({4.0, 4, 4, 6}, {h(1, 1), h(1, 2), h(1, 3), h(2, 1)})
+
+        ' A third type, then Annuler: the soils of the first two stay as they were.
+        Ty = 3
+        ReDim Preserve nf(3), ipp(3), dp(3), alpha(3), l(3)
+        f = New frmSols()
+        boites = AvecBoites(
+            Sub()
+                f.Show()
+                f.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.Empty(boites)
+        Assert.Equal({3, 1, 0}, {nCouche(1), nCouche(2), nCouche(3)})
+        Assert.Equal({10000.0, 40000, 30000}, {k(1, 1, 2), k(1, 3, 2), k(2, 1, 2)})
+        Assert.Equal({4.0, 6}, {h(1, 3), h(2, 1)})
     End Sub
 
 End Class
