@@ -125,6 +125,7 @@ Partial Class frmK
         Me.lblK.Size = New System.Drawing.Size(51, 22)
         Me.lblK.TabIndex = 10
         Me.lblK.Text = "22,60"
+        Me.lblK.UseCompatibleTextRendering = True
         '
         'Label6
         '

@@ -1,7 +1,8 @@
 Imports System.IO
 
 ''' <summary>
-''' Splash, Tirants, Matériaux > béton, the calculation note, and the Outils and Aide menus.
+''' Splash, Tirants, Matériaux > béton, the calculation note, the reaction modulus, and the Outils
+''' and Aide menus.
 ''' </summary>
 Public Class DialoguesTests
 
@@ -109,6 +110,29 @@ Public Class DialoguesTests
         Assert.Contains("Moment maximal " & Format(max_M(3, 1, 1), "##0.000") & "(KN.m)", note)
         Assert.Contains("IV - Calcul ferraillage :", note)
         Assert.Contains("N résistant béton (Kn) = " & Format(Nrb(1, 1), "#0.000"), note)
+    End Sub
+
+    <Fact>
+    Public Sub Module_de_reaction_calcule_et_refuse_un_champ_vide()
+        ' The dialog is a child of the shown main window; its splash is closed at once.
+        Dim fenetre As New frmPieux()
+        AvecBoites(Sub() fenetre.Show())
+        fenetre.mnuModuleK.PerformClick()
+        Dim f As frmK = fenetre.MdiChildren.OfType(Of frmK)().Single()
+        f.Textalfa.Text = "0,5"
+        f.TextR.Text = "0,4"
+        f.TextE.Text = "10"
+        f.Textmu.Text = "0,33"
+        f.BtnCalcul.PerformClick()
+        Assert.Equal("63,16", f.lblK.Text)
+        ' Below R = 0,3 m, K depends on neither R nor mu.
+        f.TextR.Text = "0,2"
+        f.BtnCalcul.PerformClick()
+        Assert.Equal("44,94", f.lblK.Text)
+        f.TextE.Text = ""
+        Assert.Contains("Mauvaise entrée de donnée", Assert.Single(AvecBoites(Sub() f.BtnCalcul.PerformClick())))
+        Assert.Equal("44,94", f.lblK.Text)
+        fenetre.Hide()
     End Sub
 
     <Fact>
