@@ -131,7 +131,8 @@ Public Class frmCourbe
         myGraphics.DrawLine(myPen, x1 - 10, y1, x1 - 10, l1)
 
         ' Depth of the last layer line is the sum of all h(f, j); each further line takes off one
-        ' more thickness. E.g. thicknesses 2, 3, 5 give lines at 10, 8 and 5.
+        ' more thickness, from the last layer upward. E.g. thicknesses 2, 3, 5 give lines at 10, 5
+        ' and 2.
         Hauteur = 0
         For j = 1 To nCouche(f)
             Hauteur = Hauteur + h(f, j)
@@ -144,7 +145,7 @@ Public Class frmCourbe
         myGraphics.DrawLine(myPen_cercle23, x1, y1, x2, y1)
 
         For j = 1 To nCouche(f) - 1
-            Hauteur = Hauteur - h(f, j)
+            Hauteur = Hauteur - h(f, nCouche(f) + 1 - j)
             y1 = y + (ti * Hauteur)
             myGraphics.DrawLine(myPen_cercle23, x1, y1, x2, y1)
         Next
