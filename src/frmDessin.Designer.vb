@@ -48,7 +48,8 @@ Partial Class frmDessin
         '
         'frmDessin
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(826, 485)
         Me.Controls.Add(Me.CBoxFile)
         Me.Controls.Add(Me.CBoxPieu)
