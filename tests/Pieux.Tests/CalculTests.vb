@@ -47,4 +47,36 @@ Public Class CalculTests
         Assert.NotEqual(0.0, dyp(3, 1, 1, pointe))
     End Sub
 
+    <Fact>
+    Public Sub Courbes_tracent_les_couches_a_leur_profondeur()
+        Assert.True(OuvrirExemple())
+        ' Layers of 2, 4 and 6 m under the 12 m pile: boundaries 2, 6 and 12 m below the head.
+        h(1, 1) = 2 : h(1, 2) = 4 : h(1, 3) = 6
+        Dim fenetre As frmPieux = Executer()
+        fenetre.mnuCourbesMoment.PerformClick()
+        Dim image As PictureBox = fenetre.MdiChildren.OfType(Of frmCourbe)().Single().Image
+        Dim trace As New Bitmap(image.Width, image.Height)
+        image.DrawToBitmap(trace, New Rectangle(0, 0, image.Width, image.Height))
+        Dim lignes As New List(Of Integer)
+        For ligne As Integer = 0 To image.Height - 1
+            If trace.GetPixel(20, ligne).ToArgb() = Color.Aqua.ToArgb() Then lignes.Add(ligne)
+        Next
+        Dim pixels_par_metre As Double = (image.Height - 30) / l(1)
+        Assert.Equal({2.0, 6, 12}, lignes.Select(Function(ligne) Math.Round((ligne - 10) / pixels_par_metre)))
+    End Sub
+
+    <Fact>
+    Public Sub Plan_garde_ses_listes_dans_la_fenetre()
+        ' The drawing is a child of the shown main window; its splash is closed at once.
+        Dim fenetre As New frmPieux()
+        AvecBoites(Sub() fenetre.Show())
+        Assert.True(OuvrirDeuxTypes())
+        Executer()
+        fenetre.mnuPlan.PerformClick()
+        Dim f As frmDessin = fenetre.MdiChildren.OfType(Of frmDessin)().Single()
+        Assert.Equal(Ty, f.CBoxPieu.Items.Count)
+        Assert.InRange(f.CBoxFile.Right, f.CBoxPieu.Right, f.ClientSize.Width)
+        fenetre.Hide()
+    End Sub
+
 End Class
