@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word's interop types (Microsoft.Office.Interop.Word): Word is a host
 ' program that can't be had here. It holds only the members that Affichage_Note_de_Calcul.vb
 ' calls. The document keeps its paragraphs as they are typed; making the application visible
-' writes the document's text, one paragraph a line, to standard output.
+' writes the document's text, one paragraph a line, to standard output in UTF-8.
 
 Namespace Microsoft.Office.Interop.Word
 
@@ -61,6 +61,8 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(ByVal value As Boolean)
                 If value And Not m_visible Then
+                    ' The console may have fallen back to ASCII; a writer set by Console.SetOut is kept.
+                    If Console.Out.Encoding.Equals(Console.OutputEncoding) Then Console.OutputEncoding = New System.Text.UTF8Encoding(False)
                     For Each doc As Document In Documents.Items
                         For i As Integer = 1 To doc.Paragraphs.Count
                             Console.Out.WriteLine(doc.Paragraphs(i).Range.Text)
