@@ -320,7 +320,7 @@ Module Calcul
                 ' so this slot is never overwritten.
                 Y0t(iut, 0, 0) = y0(iut)
                 Z0t(iut, 0, 0) = z0(iut) + (Ytirant * om0(iut))
-                Nlb0(iut, 0, 0) = Y0t(iut, 0, 0) * Sin(alphaTirant) + Z0t(iut, 0, 0)
+                Nlb0(iut, 0, 0) = Y0t(iut, 0, 0) * Sin(alphaTirant) + Z0t(iut, 0, 0) * Cos(alphaTirant)
                 n(iut, 0, 0) = muTirant * Nlb0(iut, 0, 0)
             Next
         End If
@@ -729,9 +729,9 @@ Module Calcul
                 ' that gives st ≈ 0.314.
                 st(i, ip) = (2 * 3.141592653589793 * phiAt(i, ip) ^ 2 / 4) / fel
 
-                ' The srmax1 cap applies only when sism = 0.
+                ' The srmax1 cap applies in and out of a seismic zone.
                 Select Case sism
-                    Case 0
+                    Case 0, 1
                         If st(i, ip) > srmax1 Then st(i, ip) = srmax1
                 End Select
 

@@ -37,9 +37,8 @@ Public Class frmCourbe
             CBoxType.Items.Add("Pieux de type n° : " & CStr(i))
         Next
 
-        ' The row list is built once from the largest row count of all types, and is not rebuilt
-        ' when CBoxType changes.
-        For i = 1 To Maxx(nf, Ty)
+        ' The row list holds the rows of type 1, shown first, and is rebuilt when CBoxType changes.
+        For i = 1 To nf(1)
             CBoxFile.Items.Add("File n° : " & CStr(i))
         Next
 
@@ -400,9 +399,14 @@ Public Class frmCourbe
     End Sub
 
     ''' <summary>
-    ''' Refresh repaints at once, so Paint redraws with the new selection.
+    ''' The row list takes the rows of the chosen type, from row 1. Refresh repaints at once, so
+    ''' Paint redraws with the new selection.
     ''' </summary>
     Private Sub CBoxType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoxType.SelectedIndexChanged
+        CBoxFile.Items.Clear()
+        For i As Integer = 1 To nf(CBoxType.SelectedIndex + 1)
+            CBoxFile.Items.Add("File n° : " & CStr(i))
+        Next
         Image.Refresh()
     End Sub
 

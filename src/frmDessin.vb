@@ -125,7 +125,7 @@ Public Class frmDessin
             Else
                 nb = System.Math.Truncate(nbarL(i_typ, i_file) / 2) - 1
             End If
-            b = x * (dp(i_typ) - enr) / (nb + 1)
+            b = x * (dp(i_typ) - 2 * enr) / (nb + 1)
             For i = 1 To nb
                 g.DrawLine(myPen, CSng(XX + x * enr + i * b), CSng(TT), CSng(XX + x * enr + i * b), CSng(TT - x * l(i_typ) / 2))
             Next
@@ -305,16 +305,20 @@ Public Class frmDessin
         For i = 1 To Ty
             CBoxPieu.Items.Add("Pieux de type n° : " & i)
         Next
-        ' The row list is built from the largest row count of all types, and is used for every
-        ' type.
-        For i = 1 To Maxx(nf, Ty)
+        ' The row list holds the rows of type 1, shown first, and is rebuilt when CBoxPieu changes.
+        For i = 1 To nf(1)
             CBoxFile.Items.Add("File n° : " & i)
         Next
 
     End Sub
 
     Private Sub CBoxPieu_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBoxPieu.SelectedIndexChanged
-        ' Refresh repaints at once, and the Paint handler reads the new selection.
+        ' The row list takes the rows of the chosen type, from row 1. Refresh repaints at once,
+        ' and the Paint handler reads the new selection.
+        CBoxFile.Items.Clear()
+        For i As Integer = 1 To nf(CBoxPieu.SelectedIndex + 1)
+            CBoxFile.Items.Add("File n° : " & i)
+        Next
         Me.Refresh()
 
     End Sub

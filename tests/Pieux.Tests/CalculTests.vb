@@ -48,6 +48,18 @@ Public Class CalculTests
     End Sub
 
     <Fact>
+    Public Sub En_zone_sismique_les_cadres_restent_sous_l_espacement_maximal()
+        Assert.True(OuvrirExemple())
+        sism = 1
+        sgb = 1.15
+        sgs = 1
+        ' HA16 stirrups alone would be spaced about 0,63 m; 15 HA20 diameters cap it at 0,30 m.
+        phiAtproj(1, 1) = 0.016
+        Executer()
+        Assert.InRange(st(1, 1), 0.2, 15 * phiAL(1, 1))
+    End Sub
+
+    <Fact>
     Public Sub Courbes_tracent_les_couches_a_leur_profondeur()
         Assert.True(OuvrirExemple())
         ' Layers of 2, 4 and 6 m under the 12 m pile: boundaries 2, 6 and 12 m below the head.
@@ -63,6 +75,21 @@ Public Class CalculTests
         Next
         Dim pixels_par_metre As Double = (image.Height - 30) / l(1)
         Assert.Equal({2.0, 6, 12}, lignes.Select(Function(ligne) Math.Round((ligne - 10) / pixels_par_metre)))
+    End Sub
+
+    <Fact>
+    Public Sub Courbes_proposent_les_files_du_type_choisi()
+        ' The curves are a child of the shown main window; its splash is closed at once.
+        Dim fenetre As New frmPieux()
+        AvecBoites(Sub() fenetre.Show())
+        Assert.True(OuvrirDeuxTypes())
+        Executer()
+        fenetre.mnuDeplac.PerformClick()
+        Dim f As frmCourbe = fenetre.MdiChildren.OfType(Of frmCourbe)().Single()
+        Assert.Equal(nf(1), f.CBoxFile.Items.Count)
+        f.CBoxType.SelectedIndex = 1
+        Assert.Equal(nf(2), f.CBoxFile.Items.Count)
+        fenetre.Hide()
     End Sub
 
     <Fact>
