@@ -300,8 +300,9 @@ Module General
 
         keyAscii = Asc(ee.KeyChar)
 
-        ' A fully selected field is emptied first, so typing replaces the whole value.
-        If text1.SelectionLength = text1.Text.Length Then text1.Clear()
+        ' A fully selected field is emptied first, so typing replaces the whole value; a key that
+        ' is rejected below leaves it as it is.
+        If text1.SelectionLength = text1.Text.Length And (checkAscii(keyAscii) <> 0 Or InStr(".&é""'(-è_çà", ee.KeyChar) > 0) Then text1.Clear()
 
         ' The decimal point is turned into a comma, the decimal separator these fields expect.
         If keyAscii = 46 Then

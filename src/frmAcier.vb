@@ -126,7 +126,7 @@ Public Class frmAcier
             End If
         End If
 
-        If espMax <= 0.1 Then
+        If espMax = 0 Then
             Msg = "Aucune valeur d'espacement maximal des " & vbCrLf & "barres longitudinales n'a été indiquée."
             MsgBox(Msg, 16, Text)
             verif = 0
@@ -176,12 +176,20 @@ Public Class frmAcier
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
 
         Dim verif As Boolean
+        Dim fe_avant As Integer = fe
+        Dim Vgs_avant As Double = Vgs, Eys_avant As Double = Eys, espmin_avant As Double = espmin, espMax_avant As Double = espMax
         verif = True
-        ' Lecture stores the entries before Verification runs, so they are already saved even when
-        ' verif ends False and the dialog stays open.
-        Call Lecture()
-        Call Verification(verif)
+        ' Lecture stores the entries before Verification runs; when verif ends False the values
+        ' from before are put back and the dialog stays open.
+        Try
+            Call Lecture()
+        Catch ex As Exception
+            MsgBox("Erreur de lecture " & vbCrLf & "Exception : " & ex.Message, MsgBoxStyle.Exclamation, Text)
+            verif = False
+        End Try
+        If verif Then Call Verification(verif)
         If verif = False Then
+            fe = fe_avant : Vgs = Vgs_avant : Eys = Eys_avant : espmin = espmin_avant : espMax = espMax_avant
             Exit Sub
         Else
 

@@ -52,10 +52,10 @@ Public Class frmBeton
                 TextEd.Text = EyEEd
         End Select
 
-        ' enr is stored as the cm value divided by 100. Only a product of exactly 5 or 3 picks a
-        ' preset radio; any other value goes to the Autre field, shown in cm.
-        Select Case enr * 100
-            Case 5
+        ' enr is stored as the cm value divided by 100. Only a value of 7 or 3 cm picks a preset
+        ' radio; any other value goes to the Autre field, shown in cm.
+        Select Case Round(enr * 100, 2)
+            Case 7
                 Rbtn7cm.Checked = True
                 TextEnr.Enabled = False
             Case 3
@@ -101,10 +101,13 @@ Public Class frmBeton
 #Region "Lecture & Vérification des données "
 
     ''' <summary>
-    ''' Conversion stops at the first bad field. Values assigned before it are already updated, and
-    ''' later ones keep their previous values.
+    ''' Conversion stops at the first bad field. Values assigned before it are put back as they
+    ''' were, and verif is set to False.
     ''' </summary>
-    Private Sub Lecture()
+    Private Sub Lecture(ByRef verif As Boolean)
+        Dim fc_avant As Integer = fc
+        Dim Vgb_avant As Double = Vgb
+        Dim Eyb_avant() As Double = CType(Eyb.Clone(), Double())
         Try
             fc = CInt(TextFc.Text)
             Vgb = CSng(TextGb.Text)
@@ -132,8 +135,12 @@ Public Class frmBeton
             If RbtnTresprej.Checked Then fis = 3
 
         Catch ex As Exception
+            fc = fc_avant
+            Vgb = Vgb_avant
+            Eyb = Eyb_avant
             Dim Message As String = "Le format des données entrées n'est pas valide"
             MsgBox(Message, MsgBoxStyle.Exclamation, Text)
+            verif = False
         End Try
     End Sub
 
@@ -242,7 +249,7 @@ Public Class frmBeton
 
         Dim verif As Boolean = True
 
-        Call Lecture()
+        Call Lecture(verif)
         Call Verification(verif)
 
         If verif = False Then

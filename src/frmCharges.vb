@@ -171,7 +171,10 @@ Public Class frmCharges
     ''' </summary>
     Private Sub lecture(ByRef Verif As Boolean)
         ' Each value is stored before the next box is parsed, so a parse error partway through
-        ' leaves the earlier values already overwritten.
+        ' puts back the loads kept here.
+        Dim n0_avant() As Double = CType(General.n0.Clone(), Double())
+        Dim t0_avant() As Double = CType(General.t0.Clone(), Double())
+        Dim m0_avant() As Double = CType(General.m0.Clone(), Double())
         Try
             ' unité kn et kn.m
             General.n0(1) = CDbl(TextN1.Text)
@@ -225,6 +228,9 @@ Public Class frmCharges
                 Verif = False
             End If
         Catch ex As Exception
+            General.n0 = n0_avant
+            General.t0 = t0_avant
+            General.m0 = m0_avant
             MsgBox("Erreur de lecture " + vbCrLf + "Exception : " + ex.Message, MsgBoxStyle.Exclamation, Me.Text)
             Verif = False
         End Try

@@ -37,8 +37,9 @@ Public Class frmK
         ' formula; below it K depends on neither R nor mu.
         If Epsilon >= Br Then
             K = (1 + mu) / (3 * Em) * Br * (2.65 * R / Br) ^ alfa + alfa * R / (3 * Em)
-            ' The line above yields the compliance; the modulus is 2 divided by it.
-            K = 2 / K
+            ' The line above yields twice the compliance 1/k; the modulus is k times the diameter
+            ' 2R, on the same scale as below: with mu = 1/3 both give the same K at R = 0.3 m.
+            K = 2 / K * 2 * R
         Else
             ' Example: Em = 10, alfa = 0.5 gives 2.65^0.5 ≈ 1.628, 4/3 × 1.628 + 0.5 ≈ 2.670, K =
             ' 120 / 2.670 ≈ 44.94 MPa.

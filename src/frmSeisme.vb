@@ -12,6 +12,8 @@ Public Class frmSeisme
     Private Sub Affichage()
         Dim sgstemp As String = Format(sgs, "#0.00")
         Dim sgbtemp As String = Format(sgb, "#0.00")
+        Textags.Text = sgstemp
+        Textagb.Text = sgbtemp
         Select Case sism
             Case 0
                 RbtnNonSismique.Checked = True

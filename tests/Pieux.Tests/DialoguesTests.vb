@@ -52,6 +52,12 @@ Public Class DialoguesTests
         Assert.Equal(Math.PI / 6, alphaTirant, 12)
         Executer()
         Assert.NotEqual(sans_tirant, m(1, 1, 1, 0))
+        ' The piles and the tie, whose force acts along its axis, carry N together.
+        Dim somme_n As Double = nbTirant * n(1, 0, 0) * Math.Cos(alphaTirant)
+        For jf As Integer = 1 To nf(1)
+            somme_n += np(1, jf) * n(1, 1, jf)
+        Next
+        Assert.Equal(n0(1), somme_n, 6)
 
         Dim fichier As String = Path.GetTempFileName()
         Enregistrer(fichier)
@@ -89,6 +95,94 @@ Public Class DialoguesTests
             End Sub))
         Assert.Equal(differe, Eyb(1), 6)
         Assert.Equal(instantane, Eyb(2), 6)
+
+        ' A field that can't be read keeps the dialog open, and Annuler leaves fc as it was.
+        f = New frmBeton()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                f.TextFc.Text = "30"
+                f.TextGb.Text = "1,,5"
+                f.BtnOK.PerformClick()
+            End Sub)
+        Assert.Contains("Le format des données entrées n'est pas valide", Assert.Single(boites))
+        Assert.False(f.IsDisposed)
+        f.BtnAnnul.PerformClick()
+        Assert.Equal(25, fc)
+    End Sub
+
+    <Fact>
+    Public Sub Acier_saisi_puis_refuse_sans_rien_garder()
+        Dim f As New frmAcier()
+        Assert.Empty(AvecBoites(
+            Sub()
+                f.Show()
+                f.TextespMax.Text = "40"
+                f.BtnOK.PerformClick()
+            End Sub))
+        Assert.Equal(0.4, espMax)
+
+        ' A spacing that can't be read, then one the check refuses: both keep the dialog open,
+        ' and Annuler leaves the stored spacings as they were.
+        f = New frmAcier()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                f.Textespmin.Text = "1,,2"
+                f.BtnOK.PerformClick()
+                f.Textespmin.Text = "8"
+                f.TextespMax.Text = "50"
+                f.BtnOK.PerformClick()
+            End Sub)
+        Assert.Equal(2, boites.Count)
+        Assert.Contains("Erreur de lecture", boites(0))
+        Assert.Contains("Le CCTG 62 recommande un espacement supérieur à 10 cm.", boites(1))
+        f.BtnAnnul.PerformClick()
+        Assert.Equal({0.11, 0.4}, {espmin, espMax})
+    End Sub
+
+    <Fact>
+    Public Sub Charges_en_MN_et_lecture_refusee_sans_rien_garder()
+        Assert.True(OuvrirExemple())
+        Dim f As New frmCharges()
+        Assert.Empty(AvecBoites(
+            Sub()
+                f.Show()
+                f.CBoxUnite.SelectedIndex = 1
+                f.TextN1.Text = "2,5"
+                f.OK_Button.PerformClick()
+            End Sub))
+        Assert.Equal(2500.0, n0(1))
+
+        ' A box that can't be read after a valid one: Annuler leaves every load as it was.
+        f = New frmCharges()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                f.CBoxUnite.SelectedIndex = 1
+                f.TextN1.Text = "3"
+                f.TextT2.Text = "1,,2"
+                f.OK_Button.PerformClick()
+                f.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.Contains("Erreur de lecture", Assert.Single(boites))
+        Assert.Equal({2500.0, 500}, {n0(1), n0(2)})
+        Assert.Equal({100.0, 150}, {t0(1), t0(2)})
+    End Sub
+
+    <Fact>
+    Public Sub Seisme_garde_ses_coefficients()
+        sism = 1
+        sgb = 1.3
+        sgs = 1
+        Dim f As New frmSeisme()
+        Assert.Empty(AvecBoites(
+            Sub()
+                f.Show()
+                f.BtnOK.PerformClick()
+            End Sub))
+        Assert.Equal(1, sism)
+        Assert.Equal({1.3, 1.0}, {sgb, sgs})
     End Sub
 
     <Fact>
@@ -124,7 +218,7 @@ Public Class DialoguesTests
         f.TextE.Text = "10"
         f.Textmu.Text = "0,33"
         f.BtnCalcul.PerformClick()
-        Assert.Equal("63,16", f.lblK.Text)
+        Assert.Equal("50,53", f.lblK.Text)
         ' Below R = 0,3 m, K depends on neither R nor mu.
         f.TextR.Text = "0,2"
         f.BtnCalcul.PerformClick()
