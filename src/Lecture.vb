@@ -557,11 +557,11 @@ Module Lecture
         ' and jj is the row within the type's block.
         If k > k1 * maxx(nf, Ty) Then k1 = k1 + 1
         jj = k - (k1 - 1) * maxx(nf, Ty)
-        ' Arrays from an earlier read are reused unless they are missing or their first dimension
-        ' is smaller than Ty + 1. The second dimension is not compared.
+        ' Arrays from an earlier read are reused unless they are missing or smaller than Ty types
+        ' of maxx(nf, Ty) rows.
         If phiALproj Is Nothing Then
             ReDim phiAtproj(Ty, maxx(nf, Ty)), phiALproj(Ty, maxx(nf, Ty)), nbarLproj(Ty, maxx(nf, Ty))
-        ElseIf (Ty + 1) > phiALproj.GetLength(0) Then
+        ElseIf (Ty + 1) > phiALproj.GetLength(0) Or (maxx(nf, Ty) + 1) > phiALproj.GetLength(1) Then
             ReDim phiAtproj(Ty, maxx(nf, Ty)), phiALproj(Ty, maxx(nf, Ty)), nbarLproj(Ty, maxx(nf, Ty))
         End If
         If Not IsNumeric(mot(1)) Then Verification_point(mot(1))

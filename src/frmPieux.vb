@@ -135,12 +135,12 @@ Public Class frmPieux
             .FilterIndex = 1
             .RestoreDirectory = True
         End With
-        OpenFileDialog1.ShowDialog()
+        Dim choix As DialogResult = OpenFileDialog1.ShowDialog()
 
         Dim lecture_normale As Boolean
         ' Resets before reading so nothing from the previous project mixes in. A failed read
-        ' resets again to drop partial data.
-        If OpenFileDialog1.FileName <> "" Then
+        ' resets again to drop partial data. A cancelled dialog keeps the project as it is.
+        If choix = DialogResult.OK And OpenFileDialog1.FileName <> "" Then
             'remise à zéro
             Mise_a_zero_generale()
 
@@ -212,8 +212,8 @@ Public Class frmPieux
             .RestoreDirectory = True
         End With
 
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName <> "" Then
+        ' A cancelled dialog writes nothing.
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK And SaveFileDialog1.FileName <> "" Then
 
             l_strFileName = SaveFileDialog1.FileName
             Ecriture_Fichier()
@@ -232,6 +232,7 @@ Public Class frmPieux
         Catch ex As Exception
             MessageBox.Show("Pas d'imprimante connectée !", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        boite_preview.Dispose()
 
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click

@@ -55,6 +55,22 @@ Public Class FichierTests
     End Sub
 
     <Fact>
+    Public Sub Ouvrir_ou_enregistrer_sous_annules_ne_touchent_a_rien()
+        Assert.True(OuvrirExemple())
+        n0(1) = 1234
+        Dim fenetre As New frmPieux()
+        ' Both dialogs still hold the file of an earlier Ouvrir or Enregistrer sous.
+        fenetre.OpenFileDialog1.FileName = Path.Combine(Racine, "data", "Exemple.txt")
+        Dim fichier As String = Path.GetTempFileName()
+        File.Delete(fichier)
+        fenetre.SaveFileDialog1.FileName = fichier
+        AvecBoites(Sub() fenetre.OpenToolStripMenuItem.PerformClick(), annuler:=True)
+        Assert.Equal(1234.0, n0(1))
+        AvecBoites(Sub() fenetre.SaveAsToolStripMenuItem.PerformClick(), annuler:=True)
+        Assert.False(File.Exists(fichier))
+    End Sub
+
+    <Fact>
     Public Sub Enregistrer_refuse_sans_nom_ou_avec_un_pied_libre_sous_tete_articulee()
         Assert.True(OuvrirExemple())
         Dim fenetre As New frmPieux()

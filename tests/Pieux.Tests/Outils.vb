@@ -23,6 +23,8 @@ Module Outils
     Public Sub Preparer()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
         Mise_a_zero_generale()
+        ' Mise_a_zero_generale keeps the seismic zone; every test starts outside it.
+        sism = 0
     End Sub
 
     ''' <summary>
@@ -71,9 +73,10 @@ Module Outils
 
     ''' <summary>
     ''' Runs the action; each modal box it opens is answered with its accept button (OK, Yes) or
-    ''' closed, and the texts it showed are given back.
+    ''' closed, or closed whatever its buttons when annuler is set, and the texts it showed are
+    ''' given back.
     ''' </summary>
-    Public Function AvecBoites(ByVal action As Action) As List(Of String)
+    Public Function AvecBoites(ByVal action As Action, Optional ByVal annuler As Boolean = False) As List(Of String)
         Dim textes As New List(Of String)
         Dim minuterie As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler minuterie.Tick,
@@ -83,7 +86,7 @@ Module Outils
                         ' Mono's message box draws its text itself and keeps it in this field.
                         Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                         textes.Add(TexteDe(f) & If(message Is Nothing, "", vbLf & CStr(message.GetValue(f))))
-                        If f.AcceptButton IsNot Nothing Then
+                        If f.AcceptButton IsNot Nothing And Not annuler Then
                             f.AcceptButton.PerformClick()
                         Else
                             f.Close()
