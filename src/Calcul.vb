@@ -591,11 +591,11 @@ Module Calcul
         ' Vérification des aciers longitudinaux
         For i = 1 To Ty                                 ' Boucle sur les différents diamètres de pieux
             ' Minimum longitudinal steel in m². dp = 0.8 gives 0.0157·0.16 ≈ 0.00251 m²; dp =
-            ' 1.2 gives max(0.005·0.913, 0.011·0.36) ≈ 0.00456 m².
+            ' 1.2 gives max(0.005·0.913·3.1416·0.36, 0.011·0.36) ≈ 0.00516 m².
             If dp(i) < 1 Then
                 Asi = 0.015707963267948967 * dp(i) ^ 2 / 4
             Else
-                Asi = 0.005 * Sqrt(1 / dp(i))
+                Asi = 0.005 * Sqrt(1 / dp(i)) * 3.141592653589793 * dp(i) ^ 2 / 4
                 If Asi < 0.010995574287564275 * dp(i) ^ 2 / 4 Then Asi = 0.010995574287564275 * dp(i) ^ 2 / 4
             End If
 

@@ -1,6 +1,8 @@
 Public Class frmVerif
     Private i_typ As Integer = 1
     Private i_file As Integer = 1
+    Private phiAtproj1(,), phiALproj1(,) As Double    ' sauvegarde
+    Private nbarLproj1(,) As Integer    ' sauvegarde
 
     Private Sub frmVerif_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Juil 2007: teste d'abord si les tableaux de nbarLproj et phijL_proj
@@ -22,6 +24,10 @@ Public Class frmVerif
 
 
         'End of Juil 2007
+        ' Annuler gives back the bars as they were on opening.
+        phiAtproj1 = phiAtproj.Clone()
+        phiALproj1 = phiALproj.Clone()
+        nbarLproj1 = nbarLproj.Clone()
 
         Call affichage()
 
@@ -74,14 +80,14 @@ Public Class frmVerif
         'On lit les valeurs
 
         If ChkBxTransversal.Checked Then
-            ' CDbl raises on empty or non-numeric text. Unchecked boxes leave the arrays alone
-            ' because CheckedChanged has already zeroed them.
-            phiAtproj(i_typ, i_file) = CDbl(CBoxTransversal.Text) / 1000.0#
+            ' An empty or non-numeric diameter is stored as 0, as the bar count below. Unchecked
+            ' boxes leave the arrays alone because CheckedChanged has already zeroed them.
+            phiAtproj(i_typ, i_file) = If(IsNumeric(CBoxTransversal.Text), CDbl(CBoxTransversal.Text), 0) / 1000.0#
         End If
 
         If ChkBxCentral.Checked Then
             'Ecrit dans le tableau
-            phiALproj(i_typ, i_file) = CDbl(CBoxLitCentral1.Text) / 1000.0#
+            phiALproj(i_typ, i_file) = If(IsNumeric(CBoxLitCentral1.Text), CDbl(CBoxLitCentral1.Text), 0) / 1000.0#
 
 
             'Ecriture de nbarLproj
@@ -109,9 +115,9 @@ Public Class frmVerif
                 ' 0.0157079632679489662 × 0.64 / 4 ≈ 0.0025133, shown as 25.13 cm².
                 S_necess = 0.0157079632679489662 * System.Math.Pow(dp(i), 2) / 4
             Else
-                ' For dp = 1.2: 0.005 × √(1/1.2) ≈ 0.0045644, above the 0.0109955… × 1.44 / 4 ≈
-                ' 0.0039584 floor, so 45.64 cm² is required.
-                S_necess = 0.005 * Math.Sqrt(1 / dp(i))
+                ' For dp = 1.2: 0.005 × √(1/1.2) × π × 1.44 / 4 ≈ 0.0051622, above the 0.0109955… ×
+                ' 1.44 / 4 ≈ 0.0039584 floor, so 51.62 cm² is required.
+                S_necess = 0.005 * Math.Sqrt(1 / dp(i)) * 3.1415926535897931 * System.Math.Pow(dp(i), 2) / 4
                 If S_necess < 0.010995574287564275416 * System.Math.Pow(dp(i), 2) / 4 Then _
                                 S_necess = 0.010995574287564275416 * System.Math.Pow(dp(i), 2) / 4
             End If
@@ -145,7 +151,7 @@ Public Class frmVerif
         If dp(i_typ) < 1 Then
             section_min = 0.0157079632679489662 * System.Math.Pow(dp(i_typ), 2) / 4
         Else
-            section_min = 0.005 * Math.Sqrt(1 / dp(i_typ))
+            section_min = 0.005 * Math.Sqrt(1 / dp(i_typ)) * 3.1415926535897931 * System.Math.Pow(dp(i_typ), 2) / 4
             If section_min < 0.010995574287564275416 * System.Math.Pow(dp(i_typ), 2) / 4 Then _
                             section_min = 0.010995574287564275416 * System.Math.Pow(dp(i_typ), 2) / 4
         End If
@@ -181,6 +187,9 @@ Public Class frmVerif
     End Sub
 
     Private Sub BtnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAnnuler.Click
+        phiAtproj = phiAtproj1
+        phiALproj = phiALproj1
+        nbarLproj = nbarLproj1
         Me.Dispose()
         Me.Finalize()
     End Sub

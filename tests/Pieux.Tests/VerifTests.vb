@@ -49,7 +49,28 @@ Public Class VerifTests
                 f.BtnAnnuler.PerformClick()
             End Sub)
         Assert.Contains("Section d'acier insuffisante: 4,52 cm² prévu pour25,13 cm² requis.", Assert.Single(boites))
-        Assert.Equal(4, nbarLproj(1, 1))
+        ' Annuler gives back the bars read from the file.
+        Assert.Equal({12, 20}, {nbarLproj(1, 1), phiALproj(1, 1) * 1000})
+    End Sub
+
+    <Fact>
+    Public Sub Pieu_de_plus_d_un_metre_et_diametre_laisse_vide()
+        Assert.True(OuvrirExemple())
+        dp(1) = 1.2
+        Dim f As New frmVerif()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                ' 0,5 % / √1,2 of the pile's section.
+                Assert.Contains("est de 51,62 cm²", f.Label1.Text)
+                f.BtnOK.PerformClick()
+                ' A ticked box left without its diameter counts as no bar.
+                f.CBoxLitCentral1.Text = ""
+                f.BtnFilePlus.PerformClick()
+                Assert.Equal(0.0, phiALproj(1, 1))
+                f.BtnAnnuler.PerformClick()
+            End Sub)
+        Assert.Contains("37,70 cm² prévu pour51,62 cm² requis.", Assert.Single(boites))
     End Sub
 
 End Class
