@@ -15,10 +15,17 @@ Public Class frmSemelle
     Private ipp1(Ty) As Integer ' sauvegarde
     Private nf1(Ty) As Integer ' sauvegarde
     Private TY1 As Integer  ' sauvegarde
+    Private Encastre1 As Boolean  ' sauvegarde
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Dim lecture_ok As Boolean = True
         DialogResult = Windows.Forms.DialogResult.OK
         'saisie des caractéristiques géométriques
-        Call Lecture()
+        Call Lecture(lecture_ok)
+        ' A value that can't be read keeps the dialog open with its backups, for Annuler.
+        If Not lecture_ok Then
+            DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         ' The backups are released only after Lecture has written the entry back.
         dp1 = Nothing
         l1 = Nothing
@@ -152,6 +159,7 @@ Public Class frmSemelle
             Next j
         Next i
         TY1 = Ty
+        Encastre1 = Encastre
     End Sub
 
     Private Sub Lecture_initialisation()
@@ -179,6 +187,7 @@ Public Class frmSemelle
         Next i
         ' Ty is restored last, after every array has been resized to TY1.
         Ty = TY1
+        Encastre = Encastre1
     End Sub
 
     Private Sub Affichage()
@@ -250,9 +259,9 @@ Public Class frmSemelle
         TextY.Text = ""
     End Sub
 
-    Private Sub Lecture()
-        ' On a conversion error the message is shown and the fields after the failing one keep
-        ' their old values.
+    Private Sub Lecture(Optional ByRef lecture_ok As Boolean = True)
+        ' On a conversion error the message is shown, lecture_ok is set to False and the fields
+        ' after the failing one keep their old values.
         Try
             If TextTY.Text = "" Then
                 TextTY.Text = "0"
@@ -299,6 +308,7 @@ Public Class frmSemelle
             msg = "Erreur de lecture " & vbCrLf & _
               "Exception : " & ex.Message
             MsgBox(msg, MsgBoxStyle.Exclamation, Me.Text)
+            lecture_ok = False
         End Try
     End Sub
 
@@ -416,9 +426,15 @@ Public Class frmSemelle
         End If
 
         ' Only the current row's count and position are stored here, not the whole type as Lecture
-        ' would store it.
-        np(i_pieu, i_file) = CInt(TextNp.Text)
-        y(i_pieu, i_file) = CDbl(TextY.Text)
+        ' would store it. A value that can't be read keeps the current row.
+        Try
+            np(i_pieu, i_file) = CInt(TextNp.Text)
+            y(i_pieu, i_file) = CDbl(TextY.Text)
+        Catch ex As Exception
+            MsgBox("Erreur de lecture " & vbCrLf & "Exception : " & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+            TextNp.Focus()
+            Exit Sub
+        End Try
         i_file = i_file + 1
 
         'Redimensionnement des tables si nécessaire

@@ -4,11 +4,15 @@ Public Class frmSols
     Dim Ty1 As Integer = Ty
     Dim ncouche1(Ty) As Integer
     Dim k1(,,) As Double
+    Dim h1(,) As Double
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' The current fields are saved before closing so the last edited layer is not lost.
+        ' The current fields are saved before closing so the last edited layer is not lost; a
+        ' value that can't be read keeps the dialog open.
+        Dim lecture_ok As Boolean = True
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        Call Lecture_Sol()
-        Call lecture_Couche()
+        Call Lecture_Sol(lecture_ok)
+        Call lecture_Couche(lecture_ok)
+        If Not lecture_ok Then Exit Sub
         Me.Close()
     End Sub
 
@@ -21,6 +25,7 @@ Public Class frmSols
                 For j As Integer = 1 To nCouche(i)
                     k(i, j, 1) = k1(i, j, 1)
                     k(i, j, 2) = k1(i, j, 2)
+                    h(i, j) = h1(i, j)
                 Next
             Next
         End If
@@ -101,12 +106,14 @@ Public Class frmSols
         If nCouche(1) <> 0 Then
             
             ReDim k1(Ty, Maxx(nCouche, nb_type), 2)
+            ReDim h1(Ty, Maxx(nCouche, nb_type))
 
             For i As Integer = 1 To nb_type
                 ncouche1(i) = nCouche(i)
                 For j As Integer = 1 To ncouche1(i)
                     k1(i, j, 1) = k(i, j, 1)
                     k1(i, j, 2) = k(i, j, 2)
+                    h1(i, j) = h(i, j)
                 Next
             Next
             
@@ -148,22 +155,23 @@ Public Class frmSols
 
     End Sub
 
-    Private Sub Lecture_Sol()
+    Private Sub Lecture_Sol(Optional ByRef lecture_ok As Boolean = True)
         Try
             ' Non-numeric or empty text fails the conversion and shows a message; the stored count
-            ' then keeps its old value.
+            ' then keeps its old value, and lecture_ok is set to False.
             nCouche(i_type) = TextNsol.Text
         Catch ex As Exception
             Dim msg As String = "Erreur de lecture " & vbCrLf & "Exception : " & ex.Message
             MsgBox(msg, vbExclamation, Me.Text)
+            lecture_ok = False
         End Try
 
     End Sub
-    Private Sub lecture_Couche()
+    Private Sub lecture_Couche(Optional ByRef lecture_ok As Boolean = True)
         Try
 
-            ' If the thickness converts but K does not, the thickness is saved and K keeps its old
-            ' value.
+            ' If the thickness converts but K does not, the thickness is saved, K keeps its old
+            ' value and lecture_ok is set to False.
             h(i_type, i_sol) = TextEp.Text
             k(i_type, i_sol, 2) = TextK.Text
             Select Case CBoxPression.SelectedIndex
@@ -177,6 +185,7 @@ Public Class frmSols
         Catch ex As Exception
             Dim msg As String = "Erreur de lecture " & vbCrLf & "Exception : " & ex.Message
             MsgBox(msg, vbExclamation, Me.Text)
+            lecture_ok = False
         End Try
     End Sub
 
@@ -203,6 +212,7 @@ Public Class frmSols
 
             For i As Integer = 1 To Ty
                 For j As Integer = 1 To h.GetLength(1) - 1
+                    k_temp(i, j, 1) = k(i, j, 1)
                     k_temp(i, j, 2) = k(i, j, 2)
                     h_temp(i, j) = h(i, j)
                 Next
@@ -214,6 +224,7 @@ Public Class frmSols
 
             For i As Integer = 1 To Ty
                 For j As Integer = 1 To Maxx(nCouche, Ty)
+                    k(i, j, 1) = k_temp(i, j, 1)
                     k(i, j, 2) = k_temp(i, j, 2)
                     h(i, j) = h_temp(i, j)
                 Next

@@ -105,6 +105,27 @@ Public Class SemelleTests
     End Sub
 
     <Fact>
+    Public Sub Valeur_illisible_garde_le_dialogue_ouvert()
+        Assert.True(OuvrirExemple())
+        Dim f As New frmSemelle()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                f.TextNp.Text = ""
+                f.BtnFilPlus.PerformClick()
+                Assert.Equal("File n°1", f.lblFiles.Text)
+                f.TextNp.Text = "5"
+                f.TextL.Text = "1,,2"
+                f.OK_Button.PerformClick()
+            End Sub)
+        Assert.Equal(2, boites.Count)
+        Assert.All(boites, Sub(texte) Assert.Contains("Erreur de lecture", texte))
+        Assert.True(f.Visible)
+        f.Cancel_Button.PerformClick()
+        Assert.Equal(2, np(1, 1))
+    End Sub
+
+    <Fact>
     Public Sub Une_file_de_plus_s_enregistre_et_se_verifie()
         Assert.True(OuvrirExemple())
         Dim f As New frmSemelle()

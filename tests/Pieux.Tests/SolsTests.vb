@@ -60,6 +60,25 @@ Public Class SolsTests
     End Sub
 
     <Fact>
+    Public Sub Une_couche_de_plus_puis_annuler()
+        Assert.True(OuvrirExemple())
+        Dim f As New frmSols()
+        Dim boites = AvecBoites(
+            Sub()
+                f.Show()
+                SaisirCouche(f, "7", "99")
+                f.TextNsol.Text = "4"
+                f.BtnPlusCouche.PerformClick()
+                ' Past the 3 layers the arrays hold, they grow with both moduli of every layer.
+                Assert.Equal({5000.0, 99000}, {k(1, 1, 1), k(1, 1, 2)})
+                f.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.Empty(boites)
+        Assert.Equal(3, nCouche(1))
+        Assert.Equal({4.0, 10000}, {h(1, 1), k(1, 1, 2)})
+    End Sub
+
+    <Fact>
     Public Sub Un_type_ajoute_apres_les_sols()
         Assert.True(OuvrirExemple())
         ' Pieux adds a second type, as frmSemelle's next-type arrow grows the arrays.
