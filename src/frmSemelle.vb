@@ -18,14 +18,12 @@ Public Class frmSemelle
     Private Encastre1 As Boolean  ' sauvegarde
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim lecture_ok As Boolean = True
-        DialogResult = Windows.Forms.DialogResult.OK
         'saisie des caractéristiques géométriques
         Call Lecture(lecture_ok)
-        ' A value that can't be read keeps the dialog open with its backups, for Annuler.
-        If Not lecture_ok Then
-            DialogResult = Windows.Forms.DialogResult.None
-            Exit Sub
-        End If
+        ' A value that can't be read keeps the dialog open with its backups, for Annuler. The
+        ' result is set only then, as setting it closes a modal dialog.
+        If Not lecture_ok Then Exit Sub
+        DialogResult = Windows.Forms.DialogResult.OK
         ' The backups are released only after Lecture has written the entry back.
         dp1 = Nothing
         l1 = Nothing
