@@ -502,7 +502,7 @@ Module Calcul
 
         For i = 1 To Ty
             ' Calcul de l'inertie de la section circulaire
-            Inertie = 3.141592653589793 * dp(i) ^ 4 / 64
+            Inertie = PI * dp(i) ^ 4 / 64
             For iut = 1 To 2
                 EI(iut, i) = Eyb(iut) * Inertie * 1000
             Next
@@ -533,7 +533,7 @@ Module Calcul
         Dim Section#, i&
 
         For i = 1 To Ty
-            Section = 3.141592653589793 * dp(i) ^ 2 / 4
+            Section = PI * dp(i) ^ 2 / 4
             µ(1, i) = Eyb(1) * Section / l(i) * 1000
             µ(2, i) = Eyb(2) * Section / l(i) * 1000
         Next
@@ -593,10 +593,10 @@ Module Calcul
             ' Minimum longitudinal steel in m². dp = 0.8 gives 0.0157·0.16 ≈ 0.00251 m²; dp =
             ' 1.2 gives max(0.005·0.913·3.1416·0.36, 0.011·0.36) ≈ 0.00516 m².
             If dp(i) < 1 Then
-                Asi = 0.015707963267948967 * dp(i) ^ 2 / 4
+                Asi = 0.005 * PI * dp(i) ^ 2 / 4
             Else
-                Asi = 0.005 * Sqrt(1 / dp(i)) * 3.141592653589793 * dp(i) ^ 2 / 4
-                If Asi < 0.010995574287564275 * dp(i) ^ 2 / 4 Then Asi = 0.010995574287564275 * dp(i) ^ 2 / 4
+                Asi = 0.005 * Sqrt(1 / dp(i)) * PI * dp(i) ^ 2 / 4
+                If Asi < 0.0035 * PI * dp(i) ^ 2 / 4 Then Asi = 0.0035 * PI * dp(i) ^ 2 / 4
             End If
 
             For ip = 1 To nf(i)
@@ -604,7 +604,7 @@ Module Calcul
                 If phiALproj(i, ip) > 0.001 Then
                     ' For example, 12 bars of 0.025 give 12·0.000491 ≈ 0.00589 m². The message
                     ' shows m² times 10000, i.e. cm².
-                    Tr = nbarLproj(i, ip) * 3.141592653589793 * phiALproj(i, ip) ^ 2 / 4
+                    Tr = nbarLproj(i, ip) * PI * phiALproj(i, ip) ^ 2 / 4
                     nbarL(i, ip) = nbarLproj(i, ip)
                     phiAL(i, ip) = phiALproj(i, ip)
                     phiAt(i, ip) = phiAtproj(i, ip)
@@ -727,7 +727,7 @@ Module Calcul
 
                 ' Two legs per stirrup. Stirrups of 0.01 give 1.571e-4 m², and with fel = 5e-4
                 ' that gives st ≈ 0.314.
-                st(i, ip) = (2 * 3.141592653589793 * phiAt(i, ip) ^ 2 / 4) / fel
+                st(i, ip) = (2 * PI * phiAt(i, ip) ^ 2 / 4) / fel
 
                 ' The srmax1 cap applies in and out of a seismic zone.
                 Select Case sism
@@ -743,7 +743,7 @@ Module Calcul
                 ' Stirrup length in m: the perimeter inside the cover plus 10 bar diameters,
                 ' worked in cm and rounded. dp = 0.8, enr = 0.05 and bars of 0.025 give 219.9
                 ' + 25 → 2.45.
-                lT(i, ip) = Round(3.141592653589793 * d1 + 10 * phiAL(i, ip) * 100) / 100
+                lT(i, ip) = Round(PI * d1 + 10 * phiAL(i, ip) * 100) / 100
             Next
         Next
 
@@ -1096,7 +1096,7 @@ Module Calcul
                 ub0v = u0v
         End Select
 
-        Nrb(i_typ, i_file) = (c0 * fnf2(ub0v) - (c1 * fnf1(ub0v)) + (c2 * fnf0(ub0v))) - (c0 * fnf2(ub0) - c1 * fnf1(ub0) + (c2 - 4) * fnf0(ub0)) - Math.PI
+        Nrb(i_typ, i_file) = (c0 * fnf2(ub0v) - (c1 * fnf1(ub0v)) + (c2 * fnf0(ub0v))) - (c0 * fnf2(ub0) - c1 * fnf1(ub0) + (c2 - 4) * fnf0(ub0)) - PI
         Nrb(i_typ, i_file) = (fcj * R ^ 2 * Nrb(i_typ, i_file) / -2) * 1000
 
         Mrb(i_typ, i_file) = (c0 * fnf3(ub0v) - c1 * fnf2(ub0v) + c2 * fnf1(ub0v)) - (c0 * fnf3(ub0) - c1 * fnf2(ub0) + (c2 - 4) * fnf1(ub0))
@@ -1146,10 +1146,10 @@ Module Calcul
         End Select
 
         Na = (k * R * ra0 * fng1(fnAAf)) - (((k * R * y0) + es) * fng0(fnAAf)) - (((k * R * ra0 * fng1(fnBBf)) - ((k * R * y0) - es) * fng0(fnBBf)))
-        Na = Na * Eys * a(i) / Math.PI
+        Na = Na * Eys * a(i) / PI
 
         Ma = k * R * ra0 * fng2(fnAAf) - (((k * R * y0) + es) * fng1(fnAAf)) - ((k * R * ra0 * fng2(fnBBf)) - ((k * R * y0) - es) * fng1(fnBBf))
-        Ma = ra0 * R * Eys * a(i) * Ma / Math.PI
+        Ma = ra0 * R * Eys * a(i) * Ma / PI
 
     End Sub
 
@@ -1197,13 +1197,13 @@ Module Calcul
         ' Antiderivative of sqrt(1 − x²); fnf1, fnf2 and fnf3 integrate x, x² and x³ times
         ' sqrt(1 − x²) over a circular segment. For example, 2·(fnf0(1) − fnf0(−1)) = π, the
         ' area of the unit disc.
-        fnf0 = 0.5 * (Math.Asin(x) + x * (1 - x ^ 2) ^ 0.5)
+        fnf0 = 0.5 * (Asin(x) + x * (1 - x ^ 2) ^ 0.5)
     End Function
     Private Function fnf1(ByVal x As Double) As Double
         fnf1 = ((1 - x ^ 2) ^ (3 / 2)) / (-3)
     End Function
     Private Function fnf2(ByVal x As Double) As Double
-        fnf2 = (Math.Asin(x) - (x * (1 - 2 * (x ^ 2)) * (1 - x ^ 2) ^ 0.5)) / (8)
+        fnf2 = (Asin(x) - (x * (1 - 2 * (x ^ 2)) * (1 - x ^ 2) ^ 0.5)) / (8)
     End Function
     Private Function fnf3(ByVal x As Double) As Double
         fnf3 = (((1 - x ^ 2) ^ 2.5) / 5) - (((1 - x ^ 2) ^ (1.5)) / 3)
@@ -1211,13 +1211,13 @@ Module Calcul
     Private Function fng0(ByVal x As Double) As Double
         ' fng0, fng1 and fng2 are the antiderivatives of 1, x and x² over sqrt(1 − x²), used
         ' for steel spread on a circle.
-        fng0 = Math.Asin(x)
+        fng0 = Asin(x)
     End Function
     Private Function fng1(ByVal x As Double) As Double
         fng1 = -(1 - x ^ 2) ^ 0.5
     End Function
     Private Function fng2(ByVal x As Double) As Double
-        fng2 = 0.5 * (Math.Asin(x) - x * (1 - x ^ 2) ^ 0.5)
+        fng2 = 0.5 * (Asin(x) - x * (1 - x ^ 2) ^ 0.5)
     End Function
 
 End Module

@@ -112,21 +112,21 @@ Public Class frmVerif
         For i = j To Ty
             If dp(i) < 1 Then
                 ' Section values are in m² and shown ×10000 as cm². For dp = 0.8 this gives
-                ' 0.0157079632679489662 × 0.64 / 4 ≈ 0.0025133, shown as 25.13 cm².
-                S_necess = 0.0157079632679489662 * System.Math.Pow(dp(i), 2) / 4
+                ' 0.005 × π × 0.64 / 4 ≈ 0.0025133, shown as 25.13 cm².
+                S_necess = 0.005 * Math.PI * dp(i) ^ 2 / 4
             Else
-                ' For dp = 1.2: 0.005 × √(1/1.2) × π × 1.44 / 4 ≈ 0.0051622, above the 0.0109955… ×
+                ' For dp = 1.2: 0.005 × √(1/1.2) × π × 1.44 / 4 ≈ 0.0051622, above the 0.0035 × π ×
                 ' 1.44 / 4 ≈ 0.0039584 floor, so 51.62 cm² is required.
-                S_necess = 0.005 * Math.Sqrt(1 / dp(i)) * 3.1415926535897931 * System.Math.Pow(dp(i), 2) / 4
-                If S_necess < 0.010995574287564275416 * System.Math.Pow(dp(i), 2) / 4 Then _
-                                S_necess = 0.010995574287564275416 * System.Math.Pow(dp(i), 2) / 4
+                S_necess = 0.005 * Math.Sqrt(1 / dp(i)) * Math.PI * dp(i) ^ 2 / 4
+                If S_necess < 0.0035 * Math.PI * dp(i) ^ 2 / 4 Then _
+                                S_necess = 0.0035 * Math.PI * dp(i) ^ 2 / 4
             End If
 
             Dim j1 As Integer
             For j1 = 1 To nf(i)
                 ' A row with no longitudinal steel has count or diameter 0, so it fails whenever
                 ' the required section is above zero.
-                S_barre = nbarLproj(i, j1) * 3.1415926535897931 * System.Math.Pow(phiALproj(i, j1), 2) / 4
+                S_barre = nbarLproj(i, j1) * Math.PI * phiALproj(i, j1) ^ 2 / 4
                 If S_barre < S_necess Then
                     res = Format(S_barre * 10000, "###0.00")
                     res2 = Format(S_necess * 10000, "###0.00")
@@ -149,11 +149,11 @@ Public Class frmVerif
         ' Same formula as in Verification; keep both in step or the label and the check will
         ' disagree.
         If dp(i_typ) < 1 Then
-            section_min = 0.0157079632679489662 * System.Math.Pow(dp(i_typ), 2) / 4
+            section_min = 0.005 * Math.PI * dp(i_typ) ^ 2 / 4
         Else
-            section_min = 0.005 * Math.Sqrt(1 / dp(i_typ)) * 3.1415926535897931 * System.Math.Pow(dp(i_typ), 2) / 4
-            If section_min < 0.010995574287564275416 * System.Math.Pow(dp(i_typ), 2) / 4 Then _
-                            section_min = 0.010995574287564275416 * System.Math.Pow(dp(i_typ), 2) / 4
+            section_min = 0.005 * Math.Sqrt(1 / dp(i_typ)) * Math.PI * dp(i_typ) ^ 2 / 4
+            If section_min < 0.0035 * Math.PI * dp(i_typ) ^ 2 / 4 Then _
+                            section_min = 0.0035 * Math.PI * dp(i_typ) ^ 2 / 4
         End If
 
 
