@@ -424,7 +424,7 @@ Module Affichage_Note_de_Calcul
                     ' here because the outer loop runs on fi.
                     For i = 1 To 1
                         a = Format(Sa(fi, lite, i), "#0.00")
-                        texte = "Contrainte acier n°" & CStr(i) & " (MPa) = " & a
+                        texte = "Contrainte acier n°" & i & " (MPa) = " & a
                         Affichage(texte)
                     Next i
                     a = Format(Sbmoy(fi, lite), "#0.00")

@@ -346,7 +346,7 @@ Module Calcul
             ' Swapping h and the case 2 moduli here makes index 1 the head layer. Only
             ' k(.,.,2) is swapped, so case 1 is rebuilt from it next. Anything that reads h or
             ' k in this reversed order must stay before the restore loop further down.
-            For ik = 1 To CInt(Fix(nCouche(i) / 2))
+            For ik = 1 To nCouche(i) \ 2
                 hTmp = h(i, ik)
                 kTmp = k(i, ik, 2)
                 h(i, ik) = h(i, nCouche(i) - ik + 1)
@@ -454,7 +454,7 @@ Module Calcul
         For i = 1 To Ty
             ' Same swap as before the transfer pass; it puts h and k back in input order for
             ' later calls. k(.,.,1) is then rebuilt from the restored case 2 values.
-            For ik = 1 To CInt(Fix(nCouche(i) / 2))
+            For ik = 1 To nCouche(i) \ 2
                 hTmp = h(i, ik)
                 kTmp = k(i, ik, 2)
                 h(i, ik) = h(i, nCouche(i) - ik + 1)
@@ -737,7 +737,7 @@ Module Calcul
 
                 ' Takes one stirrup more than fits, then spreads them evenly and rounds the
                 ' spacing to the centimetre. l = 12 and st = 0.314 give 39 stirrups at 0.31.
-                nbarT(i, ip) = CInt(Fix(l(i) / st(i, ip))) + 1
+                nbarT(i, ip) = Fix(l(i) / st(i, ip)) + 1
                 st(i, ip) = Round(l(i) / nbarT(i, ip) * 100) / 100
                 d1 = (dp(i) - 2 * enr) * 100
                 ' Stirrup length in m: the perimeter inside the cover plus 10 bar diameters,

@@ -34,12 +34,12 @@ Public Class frmCourbe
         Dim i As Integer
 
         For i = 1 To Ty
-            CBoxType.Items.Add("Pieux de type n° : " & CStr(i))
+            CBoxType.Items.Add("Pieux de type n° : " & i)
         Next
 
         ' The row list holds the rows of type 1, shown first, and is rebuilt when CBoxType changes.
         For i = 1 To nf(1)
-            CBoxFile.Items.Add("File n° : " & CStr(i))
+            CBoxFile.Items.Add("File n° : " & i)
         Next
 
         ' Setting this raises CheckedChanged, which repaints, so the sustained curve is shown by
@@ -405,7 +405,7 @@ Public Class frmCourbe
     Private Sub CBoxType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoxType.SelectedIndexChanged
         CBoxFile.Items.Clear()
         For i As Integer = 1 To nf(CBoxType.SelectedIndex + 1)
-            CBoxFile.Items.Add("File n° : " & CStr(i))
+            CBoxFile.Items.Add("File n° : " & i)
         Next
         Image.Refresh()
     End Sub

@@ -56,8 +56,8 @@ Public Class frmDessin
         Dim xs As Double
         Dim ys As Double
         Dim XX, x As Double
-        Dim TT, t As Double
-        Dim phi, b As Single
+        Dim TT As Double
+        Dim b As Single
         Dim cx, cy, xc, yc As Single
         Dim alfa As Double
         Dim xo, yo, ray, yp As Double
@@ -94,7 +94,7 @@ Public Class frmDessin
         ' Pixels per metre for the elevation: half the pile length fills 70% of the form height.
         ' With rs = 800 and l = 10, x = 560 / 5 = 112, so the drawing runs from TT = 640 up to y =
         ' 80.
-        x = 0.7 * rs / CSng(cy)
+        x = 0.7 * rs / cy
         ' Dessin de la demi elevation
         myPen = New Pen(Drawing.Color.Black, 2)
         ' Draw line to screen.
@@ -120,10 +120,10 @@ Public Class frmDessin
         ' Extra bar lines are drawn only above 4 bars. For an odd count nb = floor(n/2), e.g. 9
         ' gives 4; for an even count it is n/2 - 1, e.g. 8 gives 3.
         If nbarL(i_typ, i_file) / 2 > 2 Then
-            If nbarL(i_typ, i_file) / 2 > Math.Truncate(nbarL(i_typ, i_file) / 2) Then
-                nb = System.Math.Truncate(nbarL(i_typ, i_file) / 2)
+            If nbarL(i_typ, i_file) / 2 > nbarL(i_typ, i_file) \ 2 Then
+                nb = nbarL(i_typ, i_file) \ 2
             Else
-                nb = System.Math.Truncate(nbarL(i_typ, i_file) / 2) - 1
+                nb = nbarL(i_typ, i_file) \ 2 - 1
             End If
             b = x * (dp(i_typ) - 2 * enr) / (nb + 1)
             For i = 1 To nb
@@ -133,7 +133,7 @@ Public Class frmDessin
         End If
 
         ' Creation des cadres
-        For i = 1 To CInt(Math.Truncate(nbarT(i_typ, i_file) / 2) - 2)
+        For i = 1 To nbarT(i_typ, i_file) \ 2 - 2
             ' floor(nbarT/2) - 2 stirrups are drawn, spaced st apart upward from the base, e.g.
             ' nbarT = 20 gives 8.
             g.DrawLine(myPen, CSng(XX + x * enr), CSng(TT - i * x * st(i_typ, i_file)), CSng(XX + x * (dp(i_typ) - enr)), CSng(TT - i * x * st(i_typ, i_file)))
@@ -175,7 +175,7 @@ Public Class frmDessin
         ' Bars are evenly spaced on a circle 3 px inside the cover circle, so the 6 px bar marks
         ' stay inside it. The first bar is at the top and the rest follow clockwise, because
         ' screen y grows downward.
-        alfa = 2 * Math.PI / CDbl(nbarL(i_typ, i_file))
+        alfa = 2 * Math.PI / nbarL(i_typ, i_file)
         xo = xs + x * dp(i_typ) / 2
         yo = XX + x * dp(i_typ) / 2
         ray = x * (dp(i_typ) / 2 - enr) - 3
@@ -214,7 +214,7 @@ Public Class frmDessin
         yc = XX + x * dp(i_typ) / 2 - sizeImageString.Height / 2
         g.DrawString(s1, curFont, myBrush, xc, yc)
         g.DrawEllipse(myPen, xc - 5, yc - 5, 20, 20)
-        alfa = 2 * Math.PI / CDbl(nbarL(i_typ, i_file))
+        alfa = 2 * Math.PI / nbarL(i_typ, i_file)
         ' The leader from mark 2 aims 6 px below the second bar position.
         ys = xo + ray * Math.Sin(alfa)
         yp = yo - ray * Math.Cos(alfa) + 6
