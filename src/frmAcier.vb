@@ -80,22 +80,22 @@ Public Class frmAcier
         Dim Msg As String
         Dim Reponse As Integer
 
-        ' MsgBox style 324 is Yes/No with a question icon and No as the default button. A reply of
-        ' 7 (No) rejects the value, puts focus back in its box and stops any further checks.
+        ' No is the default button. A reply of No rejects the value, puts focus back in its box
+        ' and stops any further checks.
         If fe <> 400 And fe <> 500 Then
             Msg = "La limite élastique des aciers est différente de 400 Mpa" & vbCrLf & "et de 500 Mpa." & vbCrLf & "Confirmez-vous cette valeur ?"
-            Reponse = MsgBox(Msg, 324, Text)
-            If Reponse = 7 Then
-                verif = 0
+            Reponse = MsgBox(Msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Text)
+            If Reponse = vbNo Then
+                verif = False
                 TextFe.Focus()
                 Exit Sub
             End If
         End If
         If Eys <> 200000 Then
             Msg = "La valeur du module d'Young est différente de 200 000 Mpa" & vbCrLf & "Confirmez-vous cette valeur ?"
-            Reponse = MsgBox(Msg, 324, Text)
-            If Reponse = 7 Then
-                verif = 0
+            Reponse = MsgBox(Msg, MsgBoxStyle.Information Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, Text)
+            If Reponse = vbNo Then
+                verif = False
                 TextEs.Focus()
                 Exit Sub
             End If
@@ -104,23 +104,23 @@ Public Class frmAcier
         ' click of OK.
         If Vgs = 0 Then
             Msg = "Aucune valeur n'a été indiquée pour le coefficient sur l'acier."
-            MsgBox(Msg, 16, Text)
-            verif = 0
+            MsgBox(Msg, MsgBoxStyle.Critical, Text)
+            verif = False
         End If
 
         If espmin = 0 Then
             Msg = "Aucune valeur d'espacement minimal des " & vbCrLf & "barres longitudinales n'a été indiquée."
-            MsgBox(Msg, 16, Text)
-            verif = 0
+            MsgBox(Msg, MsgBoxStyle.Critical, Text)
+            verif = False
         End If
 
-        ' Spacings are held in metres, so 0.1 is 10 cm. Style 36 is Yes/No, and here Yes (6) means
-        ' the user wants to change the value.
+        ' Spacings are held in metres, so 0.1 is 10 cm. Here Yes means the user wants to change
+        ' the value.
         If espmin <= 0.1 Then
             Msg = "Espacement minimal :" & vbCrLf & "Le CCTG 62 recommande un espacement supérieur à 10 cm. " & vbCrLf & "Voulez-vous modifier votre valeur ?"
-            Reponse = MsgBox(Msg, 36, Text)
-            If Reponse = 6 Then
-                verif = 0
+            Reponse = MsgBox(Msg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Text)
+            If Reponse = vbYes Then
+                verif = False
                 Textespmin.Focus()
                 Exit Sub
             End If
@@ -128,8 +128,8 @@ Public Class frmAcier
 
         If espMax = 0 Then
             Msg = "Aucune valeur d'espacement maximal des " & vbCrLf & "barres longitudinales n'a été indiquée."
-            MsgBox(Msg, 16, Text)
-            verif = 0
+            MsgBox(Msg, MsgBoxStyle.Critical, Text)
+            verif = False
         End If
 
     End Sub

@@ -33,7 +33,7 @@ Public Class frmPieux
         ' process name is running. A copy started under a different executable name is not
         ' counted.
         If System.Diagnostics.Process.GetProcessesByName(Diagnostics.Process.GetCurrentProcess.ProcessName).Length > 1 Then
-            MsgBox("Application déjà lancée !", 0)
+            MsgBox("Application déjà lancée !", MsgBoxStyle.OkOnly)
             End
         End If
 
