@@ -88,14 +88,12 @@ Module Lecture
     ''' </summary>
     Private Sub Donnees(ByVal toto As String, ByRef choixx As Integer, ByRef Donnee_OK As Boolean)
         Dim ctw(15), dd, ss, lg As Integer 'counting words and index of a (new) word
-        Dim a As String
         Dim mot(10) As String
         Dim motcle As String
 
         toto = LCase(toto)
         toto = Trim(toto)
         mot(1) = Left(toto, 1)
-        a = mot(1)
         If mot(1) = "'" Then
             'pas d'action,on court-circuite cette ligne
         Else
@@ -116,15 +114,11 @@ Module Lecture
                 ss = ss + 1
                 dd = InStr(1, mot(ss), " ", CompareMethod.Binary)
                 ctw(ss) = dd
-                a = mot(ss)
                 motcle = mot(ss)
                 If dd <> 0 Then
                     mot(ss) = Left(motcle, dd - 1)
-                    a = mot(ss)
                     mot(ss + 1) = Right(motcle, lg - dd)
-                    a = mot(ss + 1)
                     mot(ss + 1) = Trim(mot(ss + 1))
-                    a = mot(ss + 1)
                     lg = Len(mot(ss + 1))
                 End If
             Loop Until ctw(ss) = 0
@@ -335,7 +329,6 @@ Module Lecture
     ''' </summary>
     Private Sub Tirants(ByVal toto As String, ByRef k As Integer, ByRef choixx As Integer)
         Dim dd, ss, lg As Integer 'counting words and index of a (new) word
-        Dim ww As Integer
         Dim ctw(15) As Integer
         Dim motcle As String
         Dim mot(10) As String
@@ -360,8 +353,7 @@ Module Lecture
         Loop Until ctw(ss) = 0
 
 
-        ww = k
-        Select Case ww
+        Select Case k
 
             Case 1
                 nbTirant = CInt(mot(1))

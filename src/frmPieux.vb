@@ -166,7 +166,6 @@ Public Class frmPieux
         'Vérification avant enregistrement 
         Dim Donnee_OK As Boolean = True
         Dim message As String
-        Dim tableau() As String
         ' Must start True; Verification can only clear it.
         Verification(Donnee_OK)
         If Not Donnee_OK Then Exit Sub
@@ -183,13 +182,8 @@ Public Class frmPieux
         Ecriture_Fichier()
 
         'Affichage du répertoireet du nom de l'affaire
-        tableau = New String(4) {}
-        tableau(0) = "Fichier enregistré dans le répertoire :" & vbCrLf
-        tableau(1) = System.IO.Directory.GetParent(System.IO.Directory.GetCurrentDirectory).ToString
-        tableau(2) = "\data" & vbCrLf & "sous le nom  "
-        tableau(3) = nomAffaire
-        tableau(4) = ".txt"
-        message = String.Concat(tableau)
+        message = "Fichier enregistré dans le répertoire :" & vbCrLf & System.IO.Directory.GetParent(System.IO.Directory.GetCurrentDirectory).ToString _
+            & "\data" & vbCrLf & "sous le nom  " & nomAffaire & ".txt"
         MsgBox(message, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Me.Text)
 
     End Sub

@@ -192,7 +192,6 @@ Public Class frmSemelle
         ' affichage des données du pieu
         Dim str1, str2 As String
         Dim str3, str4, str5, str6, str7, str8, str9 As String
-        Dim holdit As Boolean = True
         str3 = Format(Ty, "#0")
         ' Stored values are converted back for display: 0.6 m shows as 60 and 0.5236 rad as 30.00.
         str2 = Format(dp(i_pieu) * 100, "#0")
@@ -228,7 +227,7 @@ Public Class frmSemelle
         ' False.
         If Encastre = False Then
             RbtnTeteArticule.Checked = True
-        ElseIf Encastre = holdit Then
+        ElseIf Encastre = True Then
             RbtnTeteEncastre.Checked = True
         End If
         Exit Sub

@@ -101,7 +101,6 @@ Public Class frmVerif
     End Sub
 
     Private Sub Verification(ByRef verif As Boolean)
-        Dim j As Integer = 1
         Dim S_barre As Double
         Dim S_necess As Double
         Dim i As Integer
@@ -109,7 +108,7 @@ Public Class frmVerif
 
         ' Every row of every type is checked, not just the one on screen. The first shortfall
         ' shows the message, sets verif False and stops.
-        For i = j To Ty
+        For i = 1 To Ty
             If dp(i) < 1 Then
                 ' Section values are in m² and shown ×10000 as cm². For dp = 0.8 this gives
                 ' 0.005 × π × 0.64 / 4 ≈ 0.0025133, shown as 25.13 cm².
