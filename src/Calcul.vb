@@ -1119,36 +1119,37 @@ Module Calcul
         Dim ra0 As Double
         Dim y0 As Double = Yn0(i_typ, i_file) / R
         ra0 = ra(i) / R
+        Dim u0v As Double
         Dim ub0v As Double
-        Dim fnBBf As Double
-        ' ub0p and ub0v are the ring coordinates where the strain reaches +es and −es.
-        ' Clamping to ±1 covers a ring that is wholly past yield on that side.
-        Dim ub0p As Double = ((k * R * y0) + es) / (k * R * ra0)
-        ub0v = ((k * R * y0) - es) / (k * R * ra0)
-        Dim fnAAf As Double
+        ' u0p and u0v are the ring coordinates where the strain reaches +es and −es.
+        ' ub0p and ub0v clamp them to ±1, which covers a ring that is wholly past yield on that
+        ' side.
+        Dim u0p As Double = ((k * R * y0) + es) / (k * R * ra0)
+        u0v = ((k * R * y0) - es) / (k * R * ra0)
+        Dim ub0p As Double
 
-        Select Case ub0p
+        Select Case u0p
             Case Is > 1
-                fnAAf = 1
+                ub0p = 1
             Case Is < -1
-                fnAAf = -1
+                ub0p = -1
             Case Else
-                fnAAf = ub0p
+                ub0p = u0p
         End Select
 
-        Select Case ub0v
+        Select Case u0v
             Case Is > 1
-                fnBBf = 1
+                ub0v = 1
             Case Is < -1
-                fnBBf = -1
+                ub0v = -1
             Case Else
-                fnBBf = ub0v
+                ub0v = u0v
         End Select
 
-        Na = (k * R * ra0 * fng1(fnAAf)) - (((k * R * y0) + es) * fng0(fnAAf)) - (((k * R * ra0 * fng1(fnBBf)) - ((k * R * y0) - es) * fng0(fnBBf)))
+        Na = (k * R * ra0 * fng1(ub0p)) - (((k * R * y0) + es) * fng0(ub0p)) - (((k * R * ra0 * fng1(ub0v)) - ((k * R * y0) - es) * fng0(ub0v)))
         Na = Na * Eys * a(i) / PI
 
-        Ma = k * R * ra0 * fng2(fnAAf) - (((k * R * y0) + es) * fng1(fnAAf)) - ((k * R * ra0 * fng2(fnBBf)) - ((k * R * y0) - es) * fng1(fnBBf))
+        Ma = k * R * ra0 * fng2(ub0p) - (((k * R * y0) + es) * fng1(ub0p)) - ((k * R * ra0 * fng2(ub0v)) - ((k * R * y0) - es) * fng1(ub0v))
         Ma = ra0 * R * Eys * a(i) * Ma / PI
 
     End Sub

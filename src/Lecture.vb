@@ -9,15 +9,15 @@ Module Lecture
     Public Sub Lecture_fichier(ByRef Donnee_OK As Boolean)
         Dim IC, k, i_type, i_file, i_couche, k_ligne, k_acier As Integer
         Dim strLectureBuffer As String
-        Dim strUnreadData As System.IO.StreamReader
+        Dim oRead As System.IO.StreamReader
         Try 'la procedure traitement d'erreurs d'ouverture de fichier peut être très compliquée, non adaptée au fichier de visual
             Donnee_OK = True 'variable pour signifier que la donnee est ok
 
             IC = 1
             k_ligne = 1
             k_acier = 1
-            strUnreadData = System.IO.File.OpenText(l_strFileName)
-            strLectureBuffer = strUnreadData.ReadLine()
+            oRead = System.IO.File.OpenText(l_strFileName)
+            strLectureBuffer = oRead.ReadLine()
             ' The header line is never parsed as data. If it lacks "pieux", the user only gets a
             ' warning and reading goes on.
             If strLectureBuffer <> "" Then titre(strLectureBuffer)
@@ -27,7 +27,7 @@ Module Lecture
             ' True.
             While (strLectureBuffer <> "")
                 IC = IC + 1
-                strLectureBuffer = strUnreadData.ReadLine()
+                strLectureBuffer = oRead.ReadLine()
                 If strLectureBuffer <> "" Then
                     ' k starts at 0, so the first data line must be a section keyword. Each
                     ' handler sets k back to 0 and k_ligne back to 1 once it has read its fixed
@@ -61,8 +61,8 @@ Module Lecture
             MsgBox("Fichier non compatible avec cette version logicielle" & vbCrLf & "Exception: " & excpt.Message)
             Donnee_OK = False
         Finally
-            If Not strUnreadData Is Nothing Then
-                strUnreadData.Close()
+            If Not oRead Is Nothing Then
+                oRead.Close()
             End If
         End Try
 

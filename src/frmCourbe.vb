@@ -8,7 +8,7 @@ Public Class frmCourbe
     Dim i_file As Integer
     Dim i_eff As Integer
 
-    Private Sub frmDeplace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCourbe_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Additems()
         i_typ = 1
@@ -139,14 +139,14 @@ Public Class frmCourbe
 
         x1 = 10
         x2 = Image.Width - 10
-        Dim myPen_cercle23 As New Pen(Drawing.Color.Aqua, 1)
+        Dim myPen_couche As New Pen(Drawing.Color.Aqua, 1)
         y1 = y + (ti * Hauteur)
-        myGraphics.DrawLine(myPen_cercle23, x1, y1, x2, y1)
+        myGraphics.DrawLine(myPen_couche, x1, y1, x2, y1)
 
         For j = 1 To nCouche(f) - 1
             Hauteur = Hauteur - h(f, nCouche(f) + 1 - j)
             y1 = y + (ti * Hauteur)
-            myGraphics.DrawLine(myPen_cercle23, x1, y1, x2, y1)
+            myGraphics.DrawLine(myPen_couche, x1, y1, x2, y1)
         Next
 
         ' Affichage_Courbe picks the quantity. Values other than 1 to 5 draw only the axes, the
