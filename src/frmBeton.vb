@@ -107,7 +107,7 @@ Public Class frmBeton
     Private Sub Lecture(ByRef verif As Boolean)
         Dim fc_avant As Integer = fc
         Dim Vgb_avant As Double = Vgb
-        Dim Eyb_avant() As Double = CType(Eyb.Clone(), Double())
+        Dim Eyb_avant() As Double = Eyb.Clone()
         Try
             fc = CInt(TextFc.Text)
             Vgb = CSng(TextGb.Text)

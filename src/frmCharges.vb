@@ -172,9 +172,9 @@ Public Class frmCharges
     Private Sub lecture(ByRef Verif As Boolean)
         ' Each value is stored before the next box is parsed, so a parse error partway through
         ' puts back the loads kept here.
-        Dim n0_avant() As Double = CType(General.n0.Clone(), Double())
-        Dim t0_avant() As Double = CType(General.t0.Clone(), Double())
-        Dim m0_avant() As Double = CType(General.m0.Clone(), Double())
+        Dim n0_avant() As Double = General.n0.Clone()
+        Dim t0_avant() As Double = General.t0.Clone()
+        Dim m0_avant() As Double = General.m0.Clone()
         Try
             ' unité kn et kn.m
             General.n0(1) = CDbl(TextN1.Text)

@@ -12,7 +12,7 @@ Public Class frmHypoCalcul
                 RbtnPrecisionAutre.Checked = True
                 ' The "###" format drops decimals and shows zero as an empty box, which Lecture
                 ' reads back as 0.
-                Val = Microsoft.VisualBasic.Format(General.Precision, "###")
+                Val = Format(General.Precision, "###")
                 TextPrecision.Text = Val
         End Select
 
