@@ -27,7 +27,7 @@ Module General
 
 
     'Longueur limites Pn fonct de h h(,)- Pn donnee par le dm coeff dimensionnels sans dimension
-    Public nf() As Integer 'nombre de couches
+    Public nf() As Integer 'nombre de files
     Public np(,) As Integer
     Public ipp() As Integer
 
